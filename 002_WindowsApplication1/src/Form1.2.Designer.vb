@@ -1,0 +1,52 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripStatusLabel2 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel3 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel4 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents ToolStripStatusLabel5 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents 文件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设计ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 帮助ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 程序说明ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 注册授权ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 关于ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设计参数读取ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 设计参数保存ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 退出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CAD版本设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2004ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2006ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2007ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2008ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2009ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2010ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2011ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2012ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2013ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AutoCad2014ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 尺寸参数设置ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 除尘器参数输出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 参数输出WrodToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 参数输出ExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 参数输出CadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 除尘器价格输出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 报价导出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 除尘器尺寸输出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 尺寸导出WrodToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 尺寸导出ExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 除尘器图形输出ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents 风量换算工具ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 压强换算工具ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 图形导出CadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 耗气量计算工具ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+End Class
