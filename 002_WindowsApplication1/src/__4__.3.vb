@@ -42,7 +42,7 @@ Partial Module 页面4函数
                 ' name equals it. The first match wins, and if nothing matches the row keeps its
                 ' defaults and adds nothing.
                 Form1.DataGridView4.Rows(i).Cells(3).Value = ccqjisuan.ccqlvliaoguige
-                For j = 1 To gzbmingcheng(i, 0, 1)
+                For j As Integer = 1 To gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = gzbmingcheng(i, j, 0) Then
                         ' Bag count = ccqlvdaishuliang × ccqshangxiangtishuliang × ccqlieshu.
                         ' Cages use the same count.
@@ -70,7 +70,7 @@ Partial Module 页面4函数
             End If
 
             If gzbmingcheng(i, 0, 0) = "脉冲阀" Then
-                For j = 1 To gzbmingcheng(i, 0, 1)
+                For j As Integer = 1 To gzbmingcheng(i, 0, 1)
                     ' Column 3 is not set for this row here. The match uses whatever spec the cell
                     ' already holds.
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = gzbmingcheng(i, j, 0) Then
@@ -95,7 +95,7 @@ Partial Module 页面4函数
             End If
 
             If gzbmingcheng(i, 0, 0) = "储气箱" Then
-                For j = 1 To gzbmingcheng(i, 0, 1)
+                For j As Integer = 1 To gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = gzbmingcheng(i, j, 0) Then
                         ' Bag counts of exactly 96 or 128 take two tanks, and every other count
                         ' takes one.
@@ -235,7 +235,7 @@ Partial Module 页面4函数
             End If
 
             If gzbmingcheng(i, 0, 0) = "螺旋输送机" Then
-                For j = 1 To gzbmingcheng(i, 0, 1)
+                For j As Integer = 1 To gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = gzbmingcheng(i, j, 0) Then
                         ' Screw conveyors are counted only when ccqhuidouleixing is true, with one
                         ' per column. Otherwise the row is zeroed and unticked as for hoppers.

@@ -41,7 +41,7 @@ Partial Module 页面4函数
                 ' A row is recalculated and totalled only when column 3 matches one of them. With
                 ' no match, or a count of zero, columns 7 and 10 keep their previous values and
                 ' the row is left out of the totals.
-                For k = 1 To 变量定义.gzbmingcheng(i, 0, 1)
+                For k As Integer = 1 To 变量定义.gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = 变量定义.gzbmingcheng(i, k, 0) Then
                         Form1.DataGridView4.Rows(i).Cells(7).Value = Form1.DataGridView4.Rows(i).Cells(5).Value * Form1.DataGridView4.Rows(i).Cells(6).Value
                         Form1.DataGridView4.Rows(i).Cells(10).Value = Form1.DataGridView4.Rows(i).Cells(8).Value * Form1.DataGridView4.Rows(i).Cells(9).Value
@@ -67,7 +67,7 @@ Partial Module 页面4函数
                 End If
             End If
             If 变量定义.gzbmingcheng(i, 0, 0) = "脉冲阀" Then
-                For k = 1 To 变量定义.gzbmingcheng(i, 0, 1)
+                For k As Integer = 1 To 变量定义.gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = 变量定义.gzbmingcheng(i, k, 0) Then
                         Form1.DataGridView4.Rows(i).Cells(7).Value = Form1.DataGridView4.Rows(i).Cells(5).Value * Form1.DataGridView4.Rows(i).Cells(6).Value
                         Form1.DataGridView4.Rows(i).Cells(10).Value = Form1.DataGridView4.Rows(i).Cells(8).Value * Form1.DataGridView4.Rows(i).Cells(9).Value
@@ -90,7 +90,7 @@ Partial Module 页面4函数
             End If
 
             If 变量定义.gzbmingcheng(i, 0, 0) = "储气箱" Then
-                For k = 1 To 变量定义.gzbmingcheng(i, 0, 1)
+                For k As Integer = 1 To 变量定义.gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = 变量定义.gzbmingcheng(i, k, 0) Then
                         Form1.DataGridView4.Rows(i).Cells(7).Value = Form1.DataGridView4.Rows(i).Cells(5).Value * Form1.DataGridView4.Rows(i).Cells(6).Value
                         Form1.DataGridView4.Rows(i).Cells(10).Value = Form1.DataGridView4.Rows(i).Cells(8).Value * Form1.DataGridView4.Rows(i).Cells(9).Value
@@ -180,7 +180,7 @@ Partial Module 页面4函数
             End If
 
             If 变量定义.gzbmingcheng(i, 0, 0) = "螺旋输送机" Then
-                For k = 1 To 变量定义.gzbmingcheng(i, 0, 1)
+                For k As Integer = 1 To 变量定义.gzbmingcheng(i, 0, 1)
                     If Form1.DataGridView4.Rows(i).Cells(3).Value = 变量定义.gzbmingcheng(i, k, 0) Then
                         Form1.DataGridView4.Rows(i).Cells(7).Value = Form1.DataGridView4.Rows(i).Cells(5).Value * Form1.DataGridView4.Rows(i).Cells(6).Value
                         Form1.DataGridView4.Rows(i).Cells(10).Value = Form1.DataGridView4.Rows(i).Cells(8).Value * Form1.DataGridView4.Rows(i).Cells(9).Value

@@ -11,7 +11,7 @@ Partial Module 参数输出
         On Error Resume Next
         Dim pw As Object, app As Object, asdf() As Integer
         Dim i As Integer, H As Integer
-        Dim C, l(2) As Double, q(2) As Double, W(2) As Double
+        Dim C As Object, l(2) As Double, q(2) As Double, W(2) As Double
         Dim txt As String
         ' Attaches to a running AutoCAD first. The ProgID version suffix is characters 2 and 3 of
         ' nm. A new instance is created only when none is running.

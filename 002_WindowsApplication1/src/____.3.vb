@@ -1,4 +1,4 @@
-Module 变量定义
+Partial Module 变量定义
     ''' <summary>
     ''' A Structure is a value type, so assigning a row from ccqbiaozhuncanshu to ccqdanqiansheji
     ''' copies it, and later edits to one do not reach the other.
@@ -169,13 +169,13 @@ Module 变量定义
     Public cbhj As Double
     Public bjhj As Double
     Public chaxunfengliang As Integer
-    Public nm As String
+    Public nm As String    '单位名称，False为中文，True为特定要求
 
     Public chaxunmianji As Double
-    Public chaxunpiancha1 As Double
-    Public chaxunpiancha2 As Double
-    Public danjiadanwei As Integer
-    Public zongjiadanwei As Integer
+    Public chaxunpiancha1 As Double '均值计算修正方法
+    Public chaxunpiancha2 As Double '风粮设计设备数量修正方法
+    Public danjiadanwei As Integer '价格统一单位，0为元，1为万元
+    Public zongjiadanwei As Integer '总价统一单位，0为元，1为万元
 
 
     Public xitongzuli As Integer

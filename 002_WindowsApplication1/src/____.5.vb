@@ -1,4 +1,4 @@
-Module 变量定义
+Partial Module 变量定义
     '包含参数变量定义
     Structure cancanshi
         ''' <summary>
@@ -30,12 +30,6 @@ Module 变量定义
         Dim ccqchukounongdu As String
         Dim ccqloufeng As String
     End Structure
-    ''' <summary>
-    ''' Bounds 0 to 100, so at most 101 models. A facs.wtl row count above 101 throws
-    ''' IndexOutOfRangeException during loading.
-    ''' </summary>
-    Public liebiaocanshu(100) As cancanshi
-    Public jiagecanshu(30, 30) As cancanshi
     '包含价格计算参数定义
     Structure jiagecanshi
         Dim jgbaohan As Integer
@@ -51,23 +45,5 @@ Module 变量定义
         Dim jgpinpai As String
         Dim jgbeizhu As String
     End Structure
-    ''' <summary>
-    ''' First index is the model row, second is that model's price item. Both run 0 to 100.
-    ''' </summary>
-    Public jiagecanshujisuan(100, 100) As jiagecanshi
     Public jiagecanshujisuan1(100, 100) As jiagecanshi
-    '包含通用参数定义
-    Public ccqdaihao As String
-    Public ccqyishiqinghui As Boolean
-    Public ccqdailongxiangduizhijing As Integer
-    Public ccqdailongxiangduichangdu As Integer
-    Public chaxunfengliang As Boolean
-    Public chaxunmianji As Boolean
-    Public chaxunpiancha1 As Integer '均值计算修正方法
-    Public chaxunpiancha2 As Integer '风粮设计设备数量修正方法
-    Public nm As Boolean    '单位名称，False为中文，True为特定要求
-    Public danjiadanwei As Integer '价格统一单位，0为元，1为万元
-    Public zongjiadanwei As Integer '总价统一单位，0为元，1为万元
-    Public xitongzuli As Boolean
-    Public jinfengkoufengsu As Boolean
 End Module
