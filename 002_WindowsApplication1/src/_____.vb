@@ -10,8 +10,8 @@ Module 初始化函数
         Dim dise As String
         dise = "."
 
-        ' The "." in the moniker means the local computer.
-        objWMIService = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & dise & "\root\cimv2")
+        ' The "." means the local computer.
+        objWMIService = CreateObject("WbemScripting.SWbemLocator").ConnectServer(dise, "root\cimv2")
         colItems = objWMIService.ExecQuery("Select * from Win32_ComputerSystem")
         ' If the query returns more than one instance, only the last one decides shouquan.
         For Each objItem In colItems
