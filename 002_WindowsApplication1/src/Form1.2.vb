@@ -310,4 +310,95 @@ Partial Public Class Form1
         tongyongcanshubaocun()
     End Sub
 
+    ''' <summary>
+    ''' AutoCad2004 to AutoCad2014 work as AutoCad2015 does: only the clicked item is checked, and
+    ''' nm takes its release and is saved.
+    ''' </summary>
+    Private Sub AutoCad2004ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AutoCad2004ToolStripMenuItem.Click, AutoCad2005ToolStripMenuItem.Click, AutoCad2006ToolStripMenuItem.Click, AutoCad2007ToolStripMenuItem.Click, AutoCad2008ToolStripMenuItem.Click, AutoCad2009ToolStripMenuItem.Click, AutoCad2010ToolStripMenuItem.Click, AutoCad2011ToolStripMenuItem.Click, AutoCad2012ToolStripMenuItem.Click, AutoCad2013ToolStripMenuItem.Click, AutoCad2014ToolStripMenuItem.Click
+        Dim banben() As ToolStripMenuItem = {AutoCad2004ToolStripMenuItem, AutoCad2005ToolStripMenuItem, AutoCad2006ToolStripMenuItem, AutoCad2007ToolStripMenuItem, AutoCad2008ToolStripMenuItem, AutoCad2009ToolStripMenuItem, AutoCad2010ToolStripMenuItem, AutoCad2011ToolStripMenuItem, AutoCad2012ToolStripMenuItem, AutoCad2013ToolStripMenuItem, AutoCad2014ToolStripMenuItem}
+        Dim hao() As String = {"R16.0", "R16.1", "R16.2", "R17.0", "R17.1", "R17.2", "R18.0", "R18.1", "R18.2", "R19.0", "R19.1"}
+        AutoCad2015ToolStripMenuItem.Checked = False
+        For i As Integer = 0 To 10
+            banben(i).Checked = banben(i) Is sender
+            If banben(i) Is sender Then nm = hao(i)
+        Next
+        tongyongcanshubaocun()
+    End Sub
+
+    Private Sub 价格参数设置ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 价格参数设置ToolStripMenuItem.Click
+        If TabPage4.Parent Is Nothing Then TabControl1.TabPages.Add(TabPage4)
+        TabControl1.SelectedTab = TabPage4
+    End Sub
+
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+        baojiajiagemoren()
+    End Sub
+
+    Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
+        baojiajiagegengxin()
+    End Sub
+
+    Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
+        chengbenjiagemoren()
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        chengbenjiagegengxin()
+    End Sub
+
+    ''' <summary>
+    ''' A rate typed on the price page recomputes its fee by jiagejisuan's rule, and a typed fee,
+    ''' rate or weight refreshes the totals of its side. Only text typed into the box (it has the
+    ''' focus) counts, so a pricing run that fills these boxes is not interrupted.
+    ''' </summary>
+    Private Sub TextBox37_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox37.TextChanged, TextBox35.TextChanged, TextBox28.TextChanged, TextBox27.TextChanged, TextBox36.TextChanged, TextBox38.TextChanged, TextBox39.TextChanged
+        If kaishi = True And sender.Focused Then
+            If sender Is TextBox37 Then TextBox25.Text = Int(bjzhongliang * 1.05 * Val(TextBox37.Text))
+            If sender Is TextBox35 Then TextBox23.Text = Int(bjzhongliang * Val(TextBox35.Text))
+            If sender Is TextBox28 Then TextBox22.Text = Int(bjzhongliang * Val(TextBox28.Text))
+            baojiajiagegengxin()
+        End If
+    End Sub
+
+    Private Sub TextBox29_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox29.TextChanged, TextBox30.TextChanged, TextBox31.TextChanged, TextBox32.TextChanged, TextBox33.TextChanged, TextBox34.TextChanged
+        If kaishi = True And sender.Focused Then
+            If sender Is TextBox29 Then TextBox32.Text = Int(cbzhongliang * 1.05 * Val(TextBox29.Text))
+            If sender Is TextBox30 Then TextBox33.Text = Int(cbzhongliang * 1.1 * Val(TextBox30.Text))
+            If sender Is TextBox31 Then TextBox34.Text = Int(cbzhongliang * 1.06 * Val(TextBox31.Text))
+            chengbenjiagegengxin()
+        End If
+    End Sub
+
+    Private Sub TextBox10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox10.TextChanged, TextBox11.TextChanged, TextBox12.TextChanged
+        canshujisuan()
+    End Sub
+
+    Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
+        canshufanganliebiao()
+    End Sub
+
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
+        canshufanganliebiaofugai(DataGridView3.CurrentCell.RowIndex)
+    End Sub
+
+    Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
+        canshufanganliebiaoshanchu(DataGridView3.CurrentCell.RowIndex)
+    End Sub
+
+    Private Sub DataGridView3_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellClick
+        fanganliebiaoxuanze()
+    End Sub
+
+    Private Sub DataGridView3_CellDoubleClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridView3.CellDoubleClick
+        If DataGridView3.CurrentCell.RowIndex <> -1 Then
+            zairufanganliebiaocanshu(DataGridView3.CurrentCell.RowIndex)
+            jiageliebiaofuzhi(DataGridView3.CurrentCell.RowIndex)
+        End If
+    End Sub
+
+    Private Sub Button8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button8.Click
+        canshujisuan()
+        jiagejisuan()
+    End Sub
+
 End Class
