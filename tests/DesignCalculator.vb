@@ -9,7 +9,7 @@ Public Module DesignCalculator
     End Property
 
     ''' <summary>
-    ''' A fresh start: the previous window closed, the counters a new process would begin with,
+    ''' A fresh start: the previous window closed, the shared values a new process begins with,
     ''' and (unless kept) no settings or design files from an earlier test.
     ''' </summary>
     Public Function Start(Optional keepFiles As Boolean = False) As Calculator.Form1
@@ -21,9 +21,12 @@ Public Module DesignCalculator
                            File.Delete(Path.Combine(Folder, name))
                        Next
                    End If
-                   Calculator.变量定义.ccqbiaozhungeshu = 0
-                   Calculator.变量定义.kaishi = False
-                   Calculator.变量定义.ccqdaihao = Nothing
+                   ' The shared values start empty, as in a new process (the arrays are refilled).
+                   For Each field In GetType(Calculator.变量定义).GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static)
+                       If Not field.FieldType.IsArray AndAlso field.FieldType IsNot GetType(Process) Then
+                           field.SetValue(Nothing, If(field.FieldType.IsValueType, Activator.CreateInstance(field.FieldType), Nothing))
+                       End If
+                   Next
                    Ui.Shown.Clear()
                    form = Calculator.My.MyProject.Forms.Form1
                    form.Show()
