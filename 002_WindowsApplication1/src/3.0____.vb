@@ -6,12 +6,14 @@ Partial Module 报价配置输出
     Sub chengbenbaojiashuchuword()
 
         Dim mywordapp As Object = ""
+        On Error Resume Next
         Dim wordapp As Object = CreateObject("Word.Application")
         mywordapp = wordapp.Documents.Add()
         If Err.Number <> 0 Then
             MsgBox("不能运行Word,请检查是否安装了Word")
             Exit Sub
         End If
+        On Error GoTo 0
 
 
         Dim titleRange As Object = mywordapp.Range(0, 0)

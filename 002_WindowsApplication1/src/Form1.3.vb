@@ -13,12 +13,14 @@ Partial Module 报价配置输出
         Dim Mycount, j As Integer
         Dim xlapp, xlbook, xlsheet As Object
         xlbook = ""
+        On Error Resume Next
         xlapp = CreateObject("excel.Application")
         xlbook = xlapp.Workbooks.Add
         If Err.Number <> 0 Then
             MsgBox("不能运行Excel，请检查是否安装了Excel")
             Exit Sub
         End If
+        On Error GoTo 0
         xlsheet = xlbook.Sheets("sheet1")
         xlsheet.Range("A2:G2").Merge()
         xlsheet.Rows("2:2").RowHeight = 26

@@ -6,11 +6,13 @@ Partial Module 参数输出
         Dim exapp, exbook, exsheet
         Dim i, j As Integer
         exbook = ""
+        On Error Resume Next
         exapp = CreateObject("excel.Application")
         exbook = exapp.Workbooks.Add
         If Err.Number <> 0 Then
             MsgBox("不能运行Excel，请检查是否安装了Excel", vbOKOnly)
         Else
+            On Error GoTo 0
             exsheet = exbook.Sheets("sheet1")
             ' The title spans all four table columns.
             exsheet.Range("A2:D2").Merge()

@@ -10,6 +10,7 @@ Partial Module 报价配置输出
         Dim rowtotal As Integer
         Dim shuzi As Object = ""
         Dim adoc As Object
+        On Error Resume Next
         adoc = CreateObject("Word.Application")
         shuzi = adoc.Documents.Add(, , , )
 
@@ -20,6 +21,7 @@ Partial Module 报价配置输出
             MsgBox("不能运行Word,请检查是否安装了Word")
             Exit Sub
         End If
+        On Error GoTo 0
 
 
         htable = shuzi.Range(0, 0)  '不加可能会崩溃

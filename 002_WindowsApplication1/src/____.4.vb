@@ -1,11 +1,13 @@
 Partial Module 报价配置输出
     Public Sub chengbenjiageshuchuexcel()
+        On Error Resume Next
         Dim xlsApp = CreateObject("excel.Application")
         Dim xlsBook = xlsApp.Workbooks.Add
         If Err.Number <> 0 Then
             MsgBox("不能运行Excel，请检查是否安装了Excel")
             Exit Sub
         End If
+        On Error GoTo 0
         Dim xlssheet = xlsBook.Sheets("sheet1")
         Dim ipjs As Integer
         ipjs = 0

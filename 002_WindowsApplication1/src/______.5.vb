@@ -9,6 +9,7 @@ Partial Module 报价配置输出
         Dim myobject As Object = ""
         Dim xlsheet As Object
         Dim dr As Integer
+        On Error Resume Next
         Dim xlapplication As Object = CreateObject("excel.Application")
 
         myobject = xlapplication.Workbooks.Add
@@ -16,6 +17,7 @@ Partial Module 报价配置输出
             MsgBox("不能运行Excel，请检查是否安装了Excel")
             Exit Sub
         End If
+        On Error GoTo 0
 
         xlsheet = myobject.Sheets("sheet1")
 
@@ -222,7 +224,7 @@ Partial Module 报价配置输出
             xlapplication.Application.WindowState = 3 '最大化窗体
             xlapplication.Application.Visible = True
         Else
-            myobject.Saveas(Application.StartupPath & "\气箱脉冲袋除尘器成本配置.xls")
+            myobject.Saveas(Application.StartupPath & "\气箱脉冲袋除尘器报价价格表.xls")
             myobject.close()
             xlapplication.Quit()
         End If
