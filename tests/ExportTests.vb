@@ -2,7 +2,11 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.XWPF.UserModel
 Imports Calculator = WindowsApplication1
 
-''' <summary>Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools.</summary>
+''' <summary>
+''' Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools. This
+''' edition's designer hides and disables the 配置导出 and 报价导出 menus, so their twelve items are
+''' clicked here through the program's own handlers only.
+''' </summary>
 Public Class ExportTests
     Private Shared Function Export(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String) As String
         Dim target = Path.Combine(DesignCalculator.Folder, file)
