@@ -1,6 +1,6 @@
 Imports Calculator = WindowsApplication1
 
-''' <summary>Jobs D5, D6 and D11 to D13: the design list and its file, settings, the price page, dialogs.</summary>
+''' <summary>Jobs D5, D6 and D11 to D14: the design list and its file, settings, the price page, dialogs, status bar.</summary>
 Public Class CalculatorSettingsTests
     Private Shared Function Cell(grid As DataGridView, row As Integer, column As Integer) As String
         Return CStr(grid.Rows(row).Cells(column).Value)
@@ -187,6 +187,26 @@ Public Class CalculatorSettingsTests
                        dialog.Close()
                        Assert.True(form.Enabled)
                    Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub D14_status_bar_keeps_the_window_on_top_and_tells_the_row_of_each_page()
+        Dim form = DesignCalculator.Start()
+        Ui.Run(Sub()
+                   Dim onTop = form.TopMost
+                   form.ToolStripStatusLabel4.PerformClick()
+                   Assert.NotEqual(onTop, form.TopMost)
+                   Assert.Equal(If(form.TopMost, "窗口置顶：是", "窗口置顶：否"), form.ToolStripStatusLabel4.Text)
+                   form.ToolStripStatusLabel4.PerformClick()
+                   Assert.Equal(onTop, form.TopMost)
+                   form.TabControl1.SelectedIndex = 1
+                   form.DataGridView2.CurrentCell = form.DataGridView2.Rows(4).Cells(1)
+                   ' The lookup page reports row 0 until a match has been chosen.
+                   form.TabControl1.SelectedIndex = 0
+                   Assert.Equal("当前列表操作 第0行", form.ToolStripStatusLabel3.Text)
+                   form.TabControl1.SelectedIndex = 1
+                   Assert.Equal("当前列表操作 第5行", form.ToolStripStatusLabel3.Text)
                End Sub)
     End Sub
 End Class

@@ -5,7 +5,7 @@
 Public Class Form3通用设置
     Inherits System.Windows.Forms.Form
 
-    Private ReadOnly mingcheng() As String = {"型号代号", "离线清灰", "袋笼相对直径(mm)", "袋笼相对长度(mm)", "查询风量(m3/h)", "查询面积(m2)", _
+    Private ReadOnly mingcheng() As String = {"型号代号", "一室清灰", "袋笼相对直径(mm)", "袋笼相对长度(mm)", "查询风量(m3/h)", "查询面积(m2)", _
         "查询偏差下限(%)", "查询偏差上限(%)", "CAD版本", "单价单位(1为万元)", "总价单位(1为万元)", "系统阻损(Pa)", "进风口风速(m/s)"}
     Friend WithEvents Table1 As New TableLayoutPanel
     Friend WithEvents CheckBox1 As New CheckBox
