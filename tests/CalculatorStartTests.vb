@@ -146,7 +146,7 @@ Public Class CalculatorStartTests
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 6)
         Ui.Run(Sub()
-                   form.TextBox12.Text = "50000"
+                   DesignCalculator.Type(form.TextBox12, "50000")
                    Assert.Contains("处理风量：50000 m3/h", DesignCalculator.Lines(form.TextBox5.Text))
                    Assert.Equal("10", form.ComboBox17.Text)
                    form.CheckBox1.Checked = True

@@ -89,12 +89,15 @@ Public Class ExportTests
         Assert.Contains("34255", word)
         word = WordTexts(Export(Function(f) f.报价导出WrodToolStripMenuItem, "气箱脉冲除尘器报价表.doc"))
         Assert.Equal("气箱脉冲除尘器分项报价表", word(0))
+        ' The body's quote: 5.04 t at 9000.
+        Assert.Contains("45360", word)
         Dim excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem1, "气箱脉冲袋除尘器成本价格表.xls"))
         Assert.Equal("气箱脉冲除尘器分项成本报价表", excel(0))
         Assert.Contains("34255", excel)
         ' The quote prices get a file of their own, next to the cost configuration's.
         excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem, "气箱脉冲袋除尘器报价价格表.xls"))
         Assert.Equal("气箱脉冲除尘器分项报价表", excel(0))
+        Assert.Contains("45360", excel)
         Assert.Contains("滤袋", DrawingTexts(Export(Function(f) f.成本导出CadToolStripMenuItem, "Drawing1.dxf")))
         Assert.Contains("滤袋", DrawingTexts(Export(Function(f) f.报价导出CadToolStripMenuItem, "Drawing1.dxf")))
     End Sub

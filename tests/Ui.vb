@@ -60,12 +60,35 @@ Public Module Ui
         owner.Invoke(Sub()
                          Try
                              action()
+                             Settle()
                          Catch ex As Exception
                              failure = ex
                          End Try
                      End Sub)
         If failure IsNot Nothing Then Throw New TargetInvocationException(failure)
     End Sub
+
+    ''' <summary>
+    ''' Waits for the pictures that PictureBox.ImageLocation loads in the background (Mono loads them
+    ''' with one WebClient a box, which refuses a second load while one is under way), as a user's
+    ''' next click comes after them.
+    ''' </summary>
+    Private Sub Settle()
+        Dim client = GetType(PictureBox).GetFields(BindingFlags.NonPublic Or BindingFlags.Instance).FirstOrDefault(Function(f) f.FieldType Is GetType(Net.WebClient))
+        If client Is Nothing Then Return
+        Dim boxes = Application.OpenForms.Cast(Of Form).SelectMany(Function(f) AllControls(f)).OfType(Of PictureBox)().ToList()
+        Dim waited = 0
+        Do While waited < 5000 AndAlso boxes.Any(Function(b) client.GetValue(b) IsNot Nothing AndAlso CType(client.GetValue(b), Net.WebClient).IsBusy)
+            Application.DoEvents()
+            Thread.Sleep(10)
+            waited += 10
+        Loop
+        Application.DoEvents()
+    End Sub
+
+    Private Function AllControls(parent As Control) As IEnumerable(Of Control)
+        Return parent.Controls.Cast(Of Control).SelectMany(Function(c) {c}.Concat(AllControls(c)))
+    End Function
 
     ''' <summary>Closes an open message box with the next queued answer, or No.</summary>
     Private Sub answerer_Tick(sender As Object, e As EventArgs) Handles answerer.Tick

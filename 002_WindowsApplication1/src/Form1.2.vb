@@ -369,8 +369,12 @@ Partial Public Class Form1
         End If
     End Sub
 
+    ''' <summary>
+    ''' Typing the speed, area or airflow refreshes the report. The routines that fill these boxes
+    ''' run canshujisuan themselves.
+    ''' </summary>
     Private Sub TextBox10_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox10.TextChanged, TextBox11.TextChanged, TextBox12.TextChanged
-        canshujisuan()
+        If sender.Focused Then canshujisuan()
     End Sub
 
     Private Sub Button6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button6.Click
