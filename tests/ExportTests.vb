@@ -2,18 +2,22 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.XWPF.UserModel
 Imports Calculator = WindowsApplication1
 
-''' <summary>
-''' Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools. This
-''' edition's designer hides and disables the 配置导出 and 报价导出 menus, so their twelve items are
-''' clicked here through the program's own handlers only.
-''' </summary>
+''' <summary>Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools.</summary>
 Public Class ExportTests
     Private Shared Function Export(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String) As String
         Dim target = Path.Combine(DesignCalculator.Folder, file)
         IO.File.Delete(target)
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
-        Ui.Run(Sub() item(form).PerformClick())
+        Ui.Run(Sub()
+                   ' The item and the menus above it are offered: shown and enabled once a model is designed.
+                   Dim entry As ToolStripItem = item(form)
+                   Do While entry IsNot Nothing
+                       Assert.True(entry.Available And entry.Enabled, entry.Text & " is not offered")
+                       entry = entry.OwnerItem
+                   Loop
+                   item(form).PerformClick()
+               End Sub)
         Assert.True(IO.File.Exists(target), file & " was not written")
         Return target
     End Function
