@@ -47,9 +47,15 @@ Public Class ExportTests
         End Using
     End Function
 
+    ''' <summary>The strings of the TEXT entities of a DXF file, read as (group code, value) pairs.</summary>
     Private Shared Function DrawingTexts(file As String) As List(Of String)
         Dim lines = IO.File.ReadAllLines(file)
-        Return Enumerable.Range(0, lines.Length - 1).Where(Function(i) lines(i) = "1" AndAlso i > 0 AndAlso Array.LastIndexOf(lines, "TEXT", i) > Array.LastIndexOf(lines, "LINE", i)).Select(Function(i) lines(i + 1)).ToList()
+        Dim texts As New List(Of String), entity = ""
+        For i = 0 To lines.Length - 2 Step 2
+            If lines(i) = "0" Then entity = lines(i + 1)
+            If lines(i) = "1" AndAlso entity = "TEXT" Then texts.Add(lines(i + 1))
+        Next
+        Return texts
     End Function
 
     <Fact>

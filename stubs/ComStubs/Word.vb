@@ -45,9 +45,9 @@ Namespace Word
 
     Public Class Document
         Public ReadOnly Property Application As Application
-        Public ReadOnly Property Tables As New Tables(Me)
+        Public ReadOnly Property Tables As New Tables
         Friend ReadOnly Text As New Text.StringBuilder()
-        Friend ReadOnly Heading As New Cell(Nothing, 0, 0)
+        Friend ReadOnly Heading As New Cell
 
         Friend Sub New(application As Application)
             Me.Application = application
@@ -160,12 +160,7 @@ Namespace Word
     End Class
 
     Public Class Tables
-        Private ReadOnly Doc As Document
         Friend ReadOnly Items As New List(Of Table)
-
-        Friend Sub New(doc As Document)
-            Me.Doc = doc
-        End Sub
 
         Public Function Add(range As Range, numRows As Integer, numColumns As Integer) As Table
             Dim table As New Table(Items.Count + 1, numRows, numColumns)
@@ -186,7 +181,7 @@ Namespace Word
             ReDim Heights(rows)
             For r As Integer = 1 To rows
                 For c As Integer = 1 To columns
-                    Grid(r, c) = New Cell(Me, r, c) With {.Position = number * PositionBase + r * 1000 + c}
+                    Grid(r, c) = New Cell With {.Position = number * PositionBase + r * 1000 + c}
                 Next
             Next
         End Sub
@@ -239,20 +234,12 @@ Namespace Word
     End Class
 
     Public Class Cell
-        Friend ReadOnly Owner As Table
-        Friend ReadOnly Row, Column As Integer
         Friend Position As Integer
         Friend Text As String = ""
         Friend FontSize As Double
         Friend Alignment As Integer
         Friend VerticalAlignment As Integer
         Friend MergedWith As Cell
-
-        Friend Sub New(owner As Table, row As Integer, column As Integer)
-            Me.Owner = owner
-            Me.Row = row
-            Me.Column = column
-        End Sub
 
         Public ReadOnly Property Range As Range
             Get
