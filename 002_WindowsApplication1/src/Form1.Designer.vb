@@ -3406,9 +3406,11 @@ Partial Class Form1
         '除尘器价格输出ToolStripMenuItem
         '
         Me.除尘器价格输出ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.成本配置ToolStripMenuItem, Me.报价配置ToolStripMenuItem})
+        Me.除尘器价格输出ToolStripMenuItem.Enabled = False
         Me.除尘器价格输出ToolStripMenuItem.Name = "除尘器价格输出ToolStripMenuItem"
         Me.除尘器价格输出ToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
         Me.除尘器价格输出ToolStripMenuItem.Text = "配置导出"
+        Me.除尘器价格输出ToolStripMenuItem.Visible = False
         '
         '成本配置ToolStripMenuItem
         '
@@ -3469,9 +3471,11 @@ Partial Class Form1
         '报价导出ToolStripMenuItem
         '
         Me.报价导出ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.成本价格ToolStripMenuItem, Me.报价价格ToolStripMenuItem})
+        Me.报价导出ToolStripMenuItem.Enabled = False
         Me.报价导出ToolStripMenuItem.Name = "报价导出ToolStripMenuItem"
         Me.报价导出ToolStripMenuItem.Size = New System.Drawing.Size(172, 22)
         Me.报价导出ToolStripMenuItem.Text = "报价导出"
+        Me.报价导出ToolStripMenuItem.Visible = False
         '
         '成本价格ToolStripMenuItem
         '
