@@ -2,10 +2,6 @@ Imports Calculator = WindowsApplication1
 
 ''' <summary>Jobs D5, D6 and D11 to D14: the design list and its file, settings, the price page, dialogs, status bar.</summary>
 Public Class CalculatorSettingsTests
-    Private Shared Function Cell(grid As DataGridView, row As Integer, column As Integer) As String
-        Return CStr(grid.Rows(row).Cells(column).Value)
-    End Function
-
     <Fact>
     Public Sub D5_design_list_add_overwrite_select_and_delete()
         Dim form = DesignCalculator.Start()
@@ -25,7 +21,7 @@ Public Class CalculatorSettingsTests
                    Assert.EndsWith("64-4", Calculator.变量定义.liebiaocanshu(0).ccqxinghao)
                    form.Button4.PerformClick()
                    Assert.Equal(1, list.RowCount)
-                   Assert.Equal("1", Cell(list, 0, 0))
+                   Assert.Equal("1", DesignCalculator.Cell(list, 0, 0))
                End Sub)
     End Sub
 
@@ -38,10 +34,10 @@ Public Class CalculatorSettingsTests
         Dim prices As New List(Of String)
         Ui.Run(Sub()
                    form.Button6.PerformClick()
-                   prices.Add(Cell(form.DataGridView4, 0, 7))
+                   prices.Add(DesignCalculator.Cell(form.DataGridView4, 0, 7))
                    form.DataGridView3.CurrentCell = form.DataGridView3.Rows(0).Cells(1)
                    Ui.Raise(form.DataGridView3, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 0))
-                   prices.Insert(0, Cell(form.DataGridView4, 0, 7))
+                   prices.Insert(0, DesignCalculator.Cell(form.DataGridView4, 0, 7))
                    Ui.Answers.Enqueue(DialogResult.Yes)
                    form.设计参数保存ToolStripMenuItem.PerformClick()
                End Sub)
@@ -53,12 +49,12 @@ Public Class CalculatorSettingsTests
                    Assert.Equal(2, form.DataGridView3.RowCount)
                    Assert.Equal(2, form.TabControl1.SelectedIndex)
                    Assert.Equal({"32", "3"}, {form.ComboBox4.Text, form.ComboBox6.Text})
-                   Assert.Equal(prices(0), Cell(form.DataGridView4, 0, 7))
+                   Assert.Equal(prices(0), DesignCalculator.Cell(form.DataGridView4, 0, 7))
                    ' A double-click loads entry 2 back into the inputs, with its prices.
                    form.DataGridView3.CurrentCell = form.DataGridView3.Rows(1).Cells(1)
                    Ui.Raise(form.DataGridView3, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 1))
                    Assert.Equal({"64", "6"}, {form.ComboBox4.Text, form.ComboBox6.Text})
-                   Assert.Equal(prices(1), Cell(form.DataGridView4, 0, 7))
+                   Assert.Equal(prices(1), DesignCalculator.Cell(form.DataGridView4, 0, 7))
                End Sub)
     End Sub
 
@@ -105,7 +101,7 @@ Public Class CalculatorSettingsTests
                    Assert.Equal("20000", form.TextBox1.Text)
                    Assert.Equal(2500, Calculator.变量定义.xitongzuli)
                    form.Button1.PerformClick()
-                   Assert.StartsWith("MC", CStr(form.DataGridView1.Rows(0).Cells(1).Value))
+                   Assert.StartsWith("MC", DesignCalculator.Cell(form.DataGridView1, 0, 1))
                End Sub)
     End Sub
 

@@ -77,7 +77,7 @@ Public Class CalculatorStartTests
                    Ui.Raise(form.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 1))
                    Assert.Equal(2, form.TabControl1.SelectedIndex)
                    Assert.Equal("PPW32-4", DesignCalculator.Lines(form.TextBox5.Text)(0))
-                   Assert.Equal("34255", CStr(form.DataGridView4.Rows(0).Cells(7).Value))
+                   Assert.Equal("34255", DesignCalculator.Cell(form.DataGridView4, 0, 7))
                End Sub)
     End Sub
 
@@ -164,8 +164,8 @@ Public Class CalculatorStartTests
                    Dim grid = form.DataGridView4
                    Assert.Equal(22, grid.RowCount)
                    ' Body: 31 kg/m² × 130 m² = 4.03 t at 8500; bags: 128 × Int(25 × 1.02 m²).
-                   Assert.Equal({"本体钢构", "4.03", "34255"}, {CStr(grid.Rows(0).Cells(2).Value), CStr(grid.Rows(0).Cells(5).Value), CStr(grid.Rows(0).Cells(7).Value)})
-                   Assert.Equal({"涤纶针刺毡", "128", "25", "3200"}, {CStr(grid.Rows(1).Cells(3).Value), CStr(grid.Rows(1).Cells(5).Value), CStr(grid.Rows(1).Cells(6).Value), CStr(grid.Rows(1).Cells(7).Value)})
+                   Assert.Equal({"本体钢构", "4.03", "34255"}, {DesignCalculator.Cell(grid, 0, 2), DesignCalculator.Cell(grid, 0, 5), DesignCalculator.Cell(grid, 0, 7)})
+                   Assert.Equal({"涤纶针刺毡", "128", "25", "3200"}, {DesignCalculator.Cell(grid, 1, 3), DesignCalculator.Cell(grid, 1, 5), DesignCalculator.Cell(grid, 1, 6), DesignCalculator.Cell(grid, 1, 7)})
                    Assert.Equal("2.5寸 直角", grid.Rows(3).Cells(3).Value)
                    Assert.Equal(True, grid.Rows(3).Cells(1).Value)
                    Dim cost = Enumerable.Range(0, 22).Where(Function(r) grid.Rows(r).Cells(1).Value = True).Sum(Function(r) CDbl(grid.Rows(r).Cells(7).Value))

@@ -42,6 +42,11 @@ Public Module DesignCalculator
                End Sub)
     End Sub
 
+    ''' <summary>A grid cell's value as text.</summary>
+    Public Function Cell(grid As DataGridView, row As Integer, column As Integer) As String
+        Return CStr(grid.Rows(row).Cells(column).Value)
+    End Function
+
     Public Function Lines(report As String) As String()
         Return report.Split({vbCrLf}, StringSplitOptions.RemoveEmptyEntries)
     End Function
