@@ -55,6 +55,12 @@ Public Class PressureConverterTests
                    grid.Rows(0).Cells(0).Value = 3
                    Converter.huansuan1(9)
                    Assert.Equal(1.0, CDbl(grid.Rows(0).Cells(2).Value))
+                   ' Text that is no number counts as 0.
+                   grid.Rows(3).Cells(0).Value = "abc"
+                   grid.CurrentCell = grid.Rows(3).Cells(0)
+                   Ui.Raise(grid, "OnCellEndEdit", New DataGridViewCellEventArgs(0, 3))
+                   Assert.Equal(0.0, CDbl(grid.Rows(3).Cells(0).Value))
+                   Assert.Equal(0.0, CDbl(grid.Rows(3).Cells(2).Value))
                End Sub)
     End Sub
 

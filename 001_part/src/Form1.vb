@@ -20,6 +20,9 @@ Public Class Form1
 
     Private Sub DataGridView1_CellEndEdit(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellEndEdit
         If DataGridView1.CurrentCell.RowIndex <> -1 Then
+            ' huansuan1 needs a number in column 0: cleared or other text counts as 0.
+            Dim input = DataGridView1.Rows(DataGridView1.CurrentCell.RowIndex).Cells(0)
+            If Not IsNumeric(input.Value) Then input.Value = Val("" & input.Value)
             ' The argument is the edited row plus one; loading passes 0.
             Call huansuan1(DataGridView1.CurrentCell.RowIndex + 1)
         End If
