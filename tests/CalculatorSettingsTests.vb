@@ -59,6 +59,24 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
+    Public Sub D6_a_save_that_cannot_write_facs_wtl_says_so()
+        Dim target = Path.Combine(DesignCalculator.Folder, "facs.wtl")
+        Dim form = DesignCalculator.Start()
+        DesignCalculator.ChooseStandardModel(form, 0)
+        Directory.CreateDirectory(target)
+        Try
+            Ui.Run(Sub()
+                       form.Button6.PerformClick()
+                       Ui.Answers.Enqueue(DialogResult.Yes)
+                       form.设计参数保存ToolStripMenuItem.PerformClick()
+                   End Sub)
+            Assert.Contains(Ui.Shown, Function(m) m.StartsWith("设计参数保存|设计参数保存失败"))
+        Finally
+            Directory.Delete(target)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub D11_the_CAD_version_chosen_is_saved_and_read_at_the_next_start()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
@@ -143,13 +161,22 @@ Public Class CalculatorSettingsTests
         Ui.Run(Sub()
                    form.价格参数设置ToolStripMenuItem.PerformClick()
                    before = {form.TextBox20.Text, form.TextBox21.Text, form.TextBox23.Text, form.TextBox33.Text}
-                   ' The quote transport fee is weight × rate, the cost one weight × 1.1 × rate; both are ticked.
+                   ' Both transport fees are weight × 1.1 × rate; both are ticked.
                    DesignCalculator.Type(form.TextBox35, "2000")
-                   Assert.Equal(CStr(Int(Calculator.变量定义.bjzhongliang * 2000)), form.TextBox23.Text)
+                   Assert.Equal(CStr(Int(Calculator.变量定义.bjzhongliang * 1.1 * 2000)), form.TextBox23.Text)
                    Assert.NotEqual(before(1), form.TextBox21.Text)
                    DesignCalculator.Type(form.TextBox30, "1000")
                    Assert.Equal(CStr(Int(Calculator.变量定义.cbzhongliang * 1.1 * 1000)), form.TextBox33.Text)
                    Assert.NotEqual(before(0), form.TextBox20.Text)
+               End Sub)
+        ' An emptied fee box counts as 0, when typed and when a grid edit refreshes the totals.
+        Ui.Run(Sub()
+                   Dim total = CDbl(form.TextBox20.Text) - CDbl(form.TextBox33.Text) / 10000
+                   DesignCalculator.Type(form.TextBox33, "")
+                   Assert.Equal(total, CDbl(form.TextBox20.Text), 6)
+                   form.DataGridView4.CurrentCell = form.DataGridView4.Rows(1).Cells(7)
+                   Ui.Raise(form.DataGridView4, "OnCellEndEdit", New DataGridViewCellEventArgs(7, 1))
+                   Assert.Equal(total, CDbl(form.TextBox20.Text), 6)
                End Sub)
         ' With kaishi set, pricing the same model again gives the totals of the first run.
         DesignCalculator.ChooseStandardModel(form, 1)

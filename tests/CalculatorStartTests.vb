@@ -1,3 +1,4 @@
+Imports NPOI.HSSF.UserModel
 Imports Calculator = WindowsApplication1
 
 ''' <summary>Jobs D1 to D4 and pricing: the start, the lookups and the design report.</summary>
@@ -31,6 +32,31 @@ Public Class CalculatorStartTests
                    form.注册授权ToolStripMenuItem.PerformClick()
                    Assert.Contains("授权使用：无", Ui.Shown.Last())
                End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub D1_a_model_row_left_empty_is_skipped_and_the_models_after_it_move_up()
+        Dim data = Path.Combine(DesignCalculator.Folder, "jbcs.dll")
+        Dim original = File.ReadAllBytes(data)
+        Try
+            Dim book As HSSFWorkbook
+            Using stream = File.OpenRead(data)
+                book = New HSSFWorkbook(stream)
+            End Using
+            Dim row = book.GetSheet("除尘器标准参数").GetRow(3)
+            row.RemoveCell(row.GetCell(0))
+            Using stream = File.Create(data)
+                book.Write(stream)
+            End Using
+            Dim form = DesignCalculator.Start()
+            Ui.Run(Sub()
+                       Assert.Equal(7, form.DataGridView2.RowCount)
+                       Assert.Equal({"3", "64-4"}, {DesignCalculator.Cell(form.DataGridView2, 2, 0), DesignCalculator.Cell(form.DataGridView2, 2, 1)})
+                       Assert.Equal("128-2×6", DesignCalculator.Cell(form.DataGridView2, 6, 1))
+                   End Sub)
+        Finally
+            File.WriteAllBytes(data, original)
+        End Try
     End Sub
 
     <Fact>
@@ -74,6 +100,8 @@ Public Class CalculatorStartTests
                    ' The speed box recomputes the airflow: area × speed × 60.
                    form.TextBox6.Text = "1.3"
                    Assert.Equal("10183", form.TextBox7.Text)
+                   form.TextBox6.Text = ""
+                   Assert.Equal("0", form.TextBox7.Text)
                    Ui.Raise(form.DataGridView1, "OnCellDoubleClick", New DataGridViewCellEventArgs(1, 1))
                    Assert.Equal(2, form.TabControl1.SelectedIndex)
                    Assert.Equal("PPW32-4", DesignCalculator.Lines(form.TextBox5.Text)(0))
@@ -93,6 +121,8 @@ Public Class CalculatorStartTests
                    Assert.Equal("35424", form.TextBox9.Text)
                    form.TextBox8.Text = "1.4"
                    Assert.Equal("49593", form.TextBox9.Text)
+                   form.TextBox8.Text = ""
+                   Assert.Equal("0", form.TextBox9.Text)
                End Sub)
         DesignCalculator.ChooseStandardModel(form, 5)
         Ui.Run(Sub()
@@ -174,6 +204,10 @@ Public Class CalculatorStartTests
                    Assert.Equal(quote / 10000, CDbl(form.TextBox40.Text), 6)
                    Assert.True(CDbl(form.TextBox20.Text) >= cost / 10000)
                    Assert.True(CDbl(form.TextBox21.Text) >= quote / 10000)
+                   ' Transport and installation are priced on the weights shown beside them, × 1.1 and × 1.06.
+                   Dim weight = Calculator.变量定义.bjzhongliang
+                   Assert.Equal(CStr(Int(weight * 1.1 * CDbl(form.TextBox35.Text))), form.TextBox23.Text)
+                   Assert.Equal(CStr(Int(weight * 1.06 * CDbl(form.TextBox28.Text))), form.TextBox22.Text)
                End Sub)
     End Sub
 End Class

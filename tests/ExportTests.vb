@@ -4,7 +4,7 @@ Imports Calculator = WindowsApplication1
 
 ''' <summary>Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools.</summary>
 Public Class ExportTests
-    Private Shared Function Export(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String) As String
+    Private Shared Function Export(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String, Optional prepare As Action(Of Calculator.Form1) = Nothing) As String
         Dim target = Path.Combine(DesignCalculator.Folder, file)
         IO.File.Delete(target)
         Dim form = DesignCalculator.Start()
@@ -12,10 +12,34 @@ Public Class ExportTests
         Ui.Run(Sub()
                    ' canshujisuan enables the item once a model is designed.
                    Assert.True(item(form).Enabled, item(form).Text & " is not enabled")
+                   If prepare IsNot Nothing Then prepare(form)
                    item(form).PerformClick()
                End Sub)
         Assert.True(IO.File.Exists(target), file & " was not written")
         Return target
+    End Function
+
+    ''' <summary>A Word export whose file cannot be written (a folder stands at its path) says so.</summary>
+    Private Shared Sub SaveFails(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String)
+        Dim target = Path.Combine(DesignCalculator.Folder, file)
+        IO.File.Delete(target)
+        Directory.CreateDirectory(target)
+        Try
+            Dim form = DesignCalculator.Start()
+            DesignCalculator.ChooseStandardModel(form, 1)
+            Ui.Run(Sub() item(form).PerformClick())
+            Assert.Contains(Ui.Shown, Function(m) m.StartsWith("外部程序调用提示|文件保存失败"))
+        Finally
+            Directory.Delete(target)
+        End Try
+    End Sub
+
+    ''' <summary>Totals in ten-thousand yuan, with a ticked fee box emptied.</summary>
+    Private Shared Function TenThousandsWithEmpty(box As Func(Of Calculator.Form1, TextBox)) As Action(Of Calculator.Form1)
+        Return Sub(f)
+                   Calculator.变量定义.zongjiadanwei = 0
+                   box(f).Text = ""
+               End Sub
     End Function
 
     ''' <summary>The heading and every table cell of a saved Word document, one string each.</summary>
@@ -68,6 +92,7 @@ Public Class ExportTests
         Dim cad = DrawingTexts(Export(Function(f) f.参数输出CadToolStripMenuItem, "Drawing1.dxf"))
         Assert.Contains("PPW32-4", cad)
         Assert.Contains("名  称", cad)
+        SaveFails(Function(f) f.参数输出WrodToolStripMenuItem, "气箱脉冲袋除尘器参数.doc")
     End Sub
 
     <Fact>
@@ -86,6 +111,8 @@ Public Class ExportTests
         Assert.Contains("本体钢构", excel)
         Assert.Contains("本体钢构", DrawingTexts(Export(Function(f) f.价格输出CadToolStripMenuItem, "Drawing1.dxf")))
         Assert.Contains("滤袋", DrawingTexts(Export(Function(f) f.报价配置导出CadToolStripMenuItem, "Drawing1.dxf")))
+        SaveFails(Function(f) f.价格输出WrodToolStripMenuItem, "气箱脉冲除尘器成本配置表.doc")
+        SaveFails(Function(f) f.报价配置导出WrodToolStripMenuItem, "气箱脉冲除尘器报价配置表.doc")
     End Sub
 
     <Fact>
@@ -97,13 +124,22 @@ Public Class ExportTests
         Assert.Equal("气箱脉冲除尘器分项报价表", word(0))
         ' The body's quote: 5.04 t at 9000.
         Assert.Contains("45360", word)
+        ' The quote's own fee boxes decide its fee rows.
+        word = WordTexts(Export(Function(f) f.报价导出WrodToolStripMenuItem, "气箱脉冲除尘器报价表.doc", Sub(f) f.CheckBox9.Checked = True))
+        Assert.Contains("加工费用", word)
+        Assert.Contains("运输费用", word)
         Dim excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem1, "气箱脉冲袋除尘器成本价格表.xls"))
         Assert.Equal("气箱脉冲除尘器分项成本报价表", excel(0))
         Assert.Contains("34255", excel)
+        ' An emptied fee box counts as 0.
+        excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem1, "气箱脉冲袋除尘器成本价格表.xls", TenThousandsWithEmpty(Function(f) f.TextBox33)))
+        Assert.Equal("0.0000", excel.SkipWhile(Function(t) t <> "运输成本").Skip(1).First(Function(t) t <> ""))
         ' The quote prices get a file of their own, next to the cost configuration's.
         excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem, "气箱脉冲袋除尘器报价价格表.xls"))
         Assert.Equal("气箱脉冲除尘器分项报价表", excel(0))
         Assert.Contains("45360", excel)
+        excel = ExcelTexts(Export(Function(f) f.成本导出ExcelToolStripMenuItem, "气箱脉冲袋除尘器报价价格表.xls", TenThousandsWithEmpty(Function(f) f.TextBox23)))
+        Assert.Equal("0.0000", excel.SkipWhile(Function(t) t <> "运输费用").Skip(1).First(Function(t) t <> ""))
         Assert.Contains("滤袋", DrawingTexts(Export(Function(f) f.成本导出CadToolStripMenuItem, "Drawing1.dxf")))
         Assert.Contains("滤袋", DrawingTexts(Export(Function(f) f.报价导出CadToolStripMenuItem, "Drawing1.dxf")))
     End Sub

@@ -172,9 +172,9 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox32.Text)
                 Else
-                    ' In ten-thousand-yuan mode the text box must hold a number, because the text
-                    ' is converted by the division.
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox32.Text / 10000, "0.0000"))
+                    ' In ten-thousand-yuan mode Val reads the text box, so empty or non-numeric
+                    ' text counts as 0.
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox32.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
@@ -187,7 +187,7 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox33.Text)
                 Else
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox33.Text / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox33.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
@@ -200,7 +200,7 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox34.Text)
                 Else
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox34.Text / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox34.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
@@ -213,7 +213,7 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox17.Text)
                 Else
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox17.Text / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox17.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
@@ -226,7 +226,7 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox19.Text)
                 Else
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox19.Text / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox19.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
@@ -239,7 +239,7 @@ Partial Module 报价配置输出
                 If zongjiadanwei = 1 Then
                     .Cell(zj, 3).Range.InsertAfter(Form1.TextBox18.Text)
                 Else
-                    .Cell(zj, 3).Range.InsertAfter(Format(Form1.TextBox18.Text / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox18.Text) / 10000, "0.0000"))
                 End If
             End With
         End If

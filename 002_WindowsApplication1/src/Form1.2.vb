@@ -95,7 +95,7 @@ Partial Public Class Form1
 
     Private Sub 设计参数保存ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 设计参数保存ToolStripMenuItem.Click
         ' Any error in this handler is skipped and execution continues with the next statement, so
-        ' a missing current cell does not stop the prompt logic.
+        ' a missing current cell does not stop the prompt logic. A failed save is reported.
         On Error Resume Next
         Dim MSG
         If DataGridView3.CurrentCell.RowIndex = -1 Then
@@ -107,6 +107,7 @@ Partial Public Class Form1
             MSG = MsgBox("将要保存设计参数，之前参数将被覆盖！", 4, "设计参数保存")
             If MSG = 6 Then '按下是按钮后的值
                 jisuancanbaocun()
+                If Err.Number <> 0 Then MsgBox("设计参数保存失败：" & Err.Description, , "设计参数保存")
             End If
         End If
     End Sub
@@ -354,8 +355,8 @@ Partial Public Class Form1
     Private Sub TextBox37_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox37.TextChanged, TextBox35.TextChanged, TextBox28.TextChanged, TextBox27.TextChanged, TextBox36.TextChanged, TextBox38.TextChanged, TextBox39.TextChanged
         If kaishi = True And sender.Focused Then
             If sender Is TextBox37 Then TextBox25.Text = Int(bjzhongliang * 1.05 * Val(TextBox37.Text))
-            If sender Is TextBox35 Then TextBox23.Text = Int(bjzhongliang * Val(TextBox35.Text))
-            If sender Is TextBox28 Then TextBox22.Text = Int(bjzhongliang * Val(TextBox28.Text))
+            If sender Is TextBox35 Then TextBox23.Text = Int(bjzhongliang * 1.1 * Val(TextBox35.Text))
+            If sender Is TextBox28 Then TextBox22.Text = Int(bjzhongliang * 1.06 * Val(TextBox28.Text))
             baojiajiagegengxin()
         End If
     End Sub

@@ -58,7 +58,7 @@ Partial Public Class Form1
         ' Setting the text from the scroll handler also fires this event. The Enabled check means
         ' nothing is recomputed while the box is disabled.
         If TextBox6.Enabled = True Then
-            TextBox7.Text = Int(变量定义.ccqlsbiaozhuncanshu(DataGridView1.CurrentCell.RowIndex).ccqguolvmianji * TextBox6.Text * 60)
+            TextBox7.Text = Int(变量定义.ccqlsbiaozhuncanshu(DataGridView1.CurrentCell.RowIndex).ccqguolvmianji * Val(TextBox6.Text) * 60)
         End If
     End Sub
 
@@ -119,7 +119,7 @@ Partial Public Class Form1
 
     Private Sub TextBox8_TextChanged(sender As System.Object, e As System.EventArgs) Handles TextBox8.TextChanged
         If TextBox8.Enabled = True Then
-            TextBox9.Text = Int(变量定义.ccqbiaozhuncanshu(DataGridView2.CurrentCell.RowIndex).ccqguolvmianji * TextBox8.Text * 60)
+            TextBox9.Text = Int(变量定义.ccqbiaozhuncanshu(DataGridView2.CurrentCell.RowIndex).ccqguolvmianji * Val(TextBox8.Text) * 60)
         End If
     End Sub
 

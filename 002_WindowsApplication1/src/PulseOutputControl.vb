@@ -26,7 +26,13 @@ Partial Module 报价配置输出
         pt1(0) = 0
         pt1(1) = 0
         pt1(2) = 0
+        Err.Clear()
         p20 = acad.ActiveDocument.Utility.GetPoint(, vbCr & "请指定[报价配置表格]原点:")
+        If Err.Number <> 0 Then
+            ' The pick was cancelled: nothing is drawn.
+            Form1.TopMost = True
+            Exit Sub
+        End If
 
         pt1(0) = p20(0)
         pt1(1) = p20(1)

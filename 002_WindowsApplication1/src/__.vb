@@ -154,7 +154,7 @@ Partial Module 报价配置输出
         End If
         ' Alignment 0 left-aligns the unit next to the amount.
         baojiatable.Cell(L, 3).Range.ParagraphFormat.Alignment = 0
-        If Form1.CheckBox2.Checked = True Then '加工费
+        If Form1.CheckBox9.Checked = True Then '加工费
             Dim t0
             t0 = baojiatable
             L = L + 1
@@ -169,14 +169,14 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t0.Cell(L, 3).Range.InsertAfter(Form1.TextBox25.Text)
             Else
-                ' In ten-thousand-yuan mode the text box must hold a number, or CDbl throws. In
-                ' yuan mode the text is written as typed.
-                t0.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox25.Text)) / 10000), "0.0000"))
+                ' In ten-thousand-yuan mode Val reads the text box, so empty or non-numeric text
+                ' counts as 0. In yuan mode the text is written as typed.
+                t0.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox25.Text)) / 10000), "0.0000"))
             End If
             t0 = Nothing
         End If
 
-        If Form1.CheckBox3.Checked = True Then '运输费
+        If Form1.CheckBox13.Checked = True Then '运输费
             Dim t1
             t1 = baojiatable
             L = L + 1
@@ -186,13 +186,13 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t1.Cell(L, 3).Range.InsertAfter(Form1.TextBox23.Text)
             Else
-                t1.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox23.Text)) / 10000), "0.0000"))
+                t1.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox23.Text)) / 10000), "0.0000"))
             End If
             t1 = Nothing
         End If
 
 
-        If Form1.CheckBox4.Checked = True Then '安装
+        If Form1.CheckBox12.Checked = True Then '安装
             Dim t2
             t2 = baojiatable
             L = L + 1
@@ -202,12 +202,12 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t2.Cell(L, 3).Range.InsertAfter(Form1.TextBox22.Text)
             Else
-                t2.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox22.Text)) / 10000), "0.0000"))
+                t2.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox22.Text)) / 10000), "0.0000"))
             End If
             t2 = Nothing
         End If
 
-        If Form1.CheckBox5.Checked = True Then '管理费
+        If Form1.CheckBox11.Checked = True Then '管理费
             Dim t3
             t3 = baojiatable
             L = L + 1
@@ -217,13 +217,13 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t3.Cell(L, 3).Range.InsertAfter(Form1.TextBox27.Text)
             Else
-                t3.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox27.Text)) / 10000), "0.0000"))
+                t3.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox27.Text)) / 10000), "0.0000"))
             End If
             t3 = Nothing
         End If
 
 
-        If Form1.CheckBox6.Checked = True Then ' 其他费
+        If Form1.CheckBox10.Checked = True Then ' 其他费
             Dim t4
             t4 = baojiatable
             L = L + 1
@@ -233,12 +233,12 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t4.Cell(L, 3).Range.InsertAfter(Form1.TextBox26.Text)
             Else
-                t4.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox26.Text)) / 10000), "0.0000"))
+                t4.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox26.Text)) / 10000), "0.0000"))
             End If
             t4 = Nothing
         End If
 
-        If Form1.CheckBox7.Checked = True Then ' 税费
+        If Form1.CheckBox8.Checked = True Then ' 税费
             Dim t5
             t5 = baojiatable
             L = L + 1
@@ -248,7 +248,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 t5.Cell(L, 3).Range.InsertAfter(Form1.TextBox24.Text)
             Else
-                t5.Cell(L, 3).Range.InsertAfter(Format(((CDbl(Form1.TextBox24.Text)) / 10000), "0.0000"))
+                t5.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox24.Text)) / 10000), "0.0000"))
             End If
             t5 = Nothing
         End If

@@ -1,7 +1,7 @@
 Module 页面3函数
     Public Sub ccqcanshufangan()
         If Not Form1.DataGridView3.CurrentCell.RowIndex = -1 Then
-            Form1.ToolStripStatusLabel3.Text = "当前列表操作 第" & (Form1.DataGridView1.CurrentCell.RowIndex + 1) & "行"
+            Form1.ToolStripStatusLabel3.Text = "当前列表操作 第" & (Form1.DataGridView3.CurrentCell.RowIndex + 1) & "行"
         Else
             Form1.Button4.Enabled = True
 

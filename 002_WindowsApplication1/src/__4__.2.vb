@@ -320,14 +320,12 @@ Partial Module 页面4函数
         Form1.TextBox25.Text = Int(bjzhongliang * 1.05 * Form1.TextBox37.Text)
         Form1.TextBox38.Text = Format(bjzhongliang * 1.1, "#.##")
         Form1.TextBox35.Text = jiagecanshushezhi.bjyunshu
-        ' Transport cost uses the unscaled weight times the rate, not the 1.1-scaled weight shown
-        ' in TextBox38.
-        Form1.TextBox23.Text = Int(bjzhongliang * Form1.TextBox35.Text)
+        ' Transport cost is the 1.1-scaled weight shown in TextBox38 times the rate.
+        Form1.TextBox23.Text = Int(bjzhongliang * 1.1 * Form1.TextBox35.Text)
         Form1.TextBox36.Text = Format(bjzhongliang * 1.06, "#.##")
         Form1.TextBox28.Text = jiagecanshushezhi.bjanzhuang
-        ' Installation cost uses the unscaled weight times the rate, not the 1.06-scaled weight
-        ' shown in TextBox36.
-        Form1.TextBox22.Text = Int(bjzhongliang * Form1.TextBox28.Text)
+        ' Installation cost is the 1.06-scaled weight shown in TextBox36 times the rate.
+        Form1.TextBox22.Text = Int(bjzhongliang * 1.06 * Form1.TextBox28.Text)
         ' The subtotal starts from the checked equipment total; the selected cost lines are added
         ' next.
         bjhj = bjbjhj

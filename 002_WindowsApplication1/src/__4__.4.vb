@@ -259,12 +259,12 @@ Partial Module 页面4函数
         ' by 10000. Its box must hold an amount in base units, not ten-thousands. The check boxes
         ' and text boxes are paired out of numeric order (CheckBox5 with TextBox17, CheckBox6 with
         ' TextBox19, CheckBox7 with TextBox18), so keep each pairing when editing.
-        If Form1.CheckBox2.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox32.Text
-        If Form1.CheckBox3.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox33.Text
-        If Form1.CheckBox4.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox34.Text
-        If Form1.CheckBox5.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox17.Text
-        If Form1.CheckBox6.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox19.Text
-        If Form1.CheckBox7.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Form1.TextBox18.Text
+        If Form1.CheckBox2.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox32.Text)
+        If Form1.CheckBox3.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox33.Text)
+        If Form1.CheckBox4.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox34.Text)
+        If Form1.CheckBox5.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox17.Text)
+        If Form1.CheckBox6.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox19.Text)
+        If Form1.CheckBox7.Checked = True Then 变量定义.cbhj = 变量定义.cbhj + Val(Form1.TextBox18.Text)
         ' The cost total, including the ticked extras, in ten-thousands.
         Form1.TextBox20.Text = 变量定义.cbhj / 10000
         ' The quote subtotal of selected rows only, before quote extras.
@@ -273,12 +273,12 @@ Partial Module 页面4函数
         ' Quote extras are paired out of order as well: CheckBox13 with TextBox23, CheckBox12 with
         ' TextBox22, CheckBox11 with TextBox27, CheckBox10 with TextBox26, CheckBox8 with
         ' TextBox24.
-        If Form1.CheckBox9.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox25.Text
-        If Form1.CheckBox13.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox23.Text
-        If Form1.CheckBox12.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox22.Text
-        If Form1.CheckBox11.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox27.Text
-        If Form1.CheckBox10.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox26.Text
-        If Form1.CheckBox8.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Form1.TextBox24.Text
+        If Form1.CheckBox9.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox25.Text)
+        If Form1.CheckBox13.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox23.Text)
+        If Form1.CheckBox12.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox22.Text)
+        If Form1.CheckBox11.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox27.Text)
+        If Form1.CheckBox10.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox26.Text)
+        If Form1.CheckBox8.Checked = True Then 变量定义.bjhj = 变量定义.bjhj + Val(Form1.TextBox24.Text)
         ' The quote total, including the ticked quote extras, in ten-thousands.
         Form1.TextBox21.Text = 变量定义.bjhj / 10000
         ' Runs last so the linked pricing display reads the totals and text boxes just written.

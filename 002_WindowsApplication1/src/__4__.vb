@@ -618,10 +618,10 @@ Partial Module 页面4函数
         Form1.TextBox25.Text = Int(bjzhongliang * 1.05 * Form1.TextBox37.Text)
         Form1.TextBox38.Text = Format(bjzhongliang * 1.1, "#.##")
         Form1.TextBox35.Text = jiagecanshushezhi.bjyunshu
-        Form1.TextBox23.Text = Int(bjzhongliang * Form1.TextBox35.Text)
+        Form1.TextBox23.Text = Int(bjzhongliang * 1.1 * Form1.TextBox35.Text)
         Form1.TextBox36.Text = Format(bjzhongliang * 1.06, "#.##")
         Form1.TextBox28.Text = jiagecanshushezhi.bjanzhuang
-        Form1.TextBox22.Text = Int(bjzhongliang * Form1.TextBox28.Text)
+        Form1.TextBox22.Text = Int(bjzhongliang * 1.06 * Form1.TextBox28.Text)
         bjhj = bjbjhj
         If Form1.CheckBox9.Checked Then bjhj += Form1.TextBox25.Text
         If Form1.CheckBox13.Checked Then bjhj += Form1.TextBox23.Text

@@ -6,8 +6,8 @@ Partial Module 参数输出
     ''' </summary>
     Public Sub cadshuchu()
         Dim curx As Object
-        ' Every failing COM call below is skipped silently, so a missing layer or a cancelled pick
-        ' does not stop the drawing.
+        ' Every failing COM call below is skipped silently, so a missing layer does not stop the
+        ' drawing; a cancelled pick ends it.
         On Error Resume Next
         Dim pw As Object, app As Object, asdf() As Integer
         Dim i As Integer, H As Integer
@@ -34,8 +34,14 @@ Partial Module 参数输出
         l(0) = 0
         l(1) = 0
         l(2) = 0
+        Err.Clear()
         ' The leading carriage return puts the prompt on a fresh command line.
         pw = app.ActiveDocument.Utility.GetPoint(, "" & vbCr & "请指定[性能参数表格]原点:")
+        If Err.Number <> 0 Then
+            ' The pick was cancelled: nothing is drawn.
+            Form1.TopMost = True
+            Exit Sub
+        End If
         l(0) = pw(0)
         l(1) = pw(1)
         l(2) = pw(2)

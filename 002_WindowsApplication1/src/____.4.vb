@@ -145,8 +145,8 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox32.Text
             Else
-                ' The text box must hold numeric text, or the conversion for the division throws.
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox32.Text / 10000, "0.0000")
+                ' Val reads the text box, so empty or non-numeric text counts as 0.
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox32.Text) / 10000, "0.0000")
             End If
 
         End If
@@ -158,7 +158,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox33.Text
             Else
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox33.Text / 10000, "0.0000")
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox33.Text) / 10000, "0.0000")
             End If
 
         End If
@@ -170,7 +170,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox34.Text
             Else
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox34.Text / 10000, "0.0000")
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox34.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox5.Checked Then
@@ -181,7 +181,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox17.Text
             Else
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox17.Text / 10000, "0.0000")
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox17.Text) / 10000, "0.0000")
             End If
 
         End If
@@ -195,7 +195,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox19.Text
             Else
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox19.Text / 10000, "0.0000")
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox19.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox7.Checked Then
@@ -206,7 +206,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlssheet.Cells(hs, 7).Value = Form1.TextBox18.Text
             Else
-                xlssheet.Cells(hs, 7).Value = Format(Form1.TextBox18.Text / 10000, "0.0000")
+                xlssheet.Cells(hs, 7).Value = Format(Val(Form1.TextBox18.Text) / 10000, "0.0000")
             End If
         End If
         hs = hs + 1

@@ -54,24 +54,23 @@ Partial Module 页面4函数
         cbhj = cbbjhj
         '除钢构
         If Form1.CheckBox2.Checked = True Then
-            ' The box text is used as a number, so it must hold a numeric value while its box is
-            ' ticked.
-            cbhj += Form1.TextBox32.Text
+            ' Val reads the box text, so an empty or non-numeric box counts as 0.
+            cbhj += Val(Form1.TextBox32.Text)
         End If
         If Form1.CheckBox3.Checked = True Then
-            cbhj += Form1.TextBox33.Text
+            cbhj += Val(Form1.TextBox33.Text)
         End If
         If Form1.CheckBox4.Checked = True Then
-            cbhj += Form1.TextBox34.Text
+            cbhj += Val(Form1.TextBox34.Text)
         End If
         If Form1.CheckBox5.Checked = True Then
-            cbhj += Form1.TextBox17.Text
+            cbhj += Val(Form1.TextBox17.Text)
         End If
         If Form1.CheckBox6.Checked = True Then
-            cbhj += Form1.TextBox19.Text
+            cbhj += Val(Form1.TextBox19.Text)
         End If
         If Form1.CheckBox7.Checked = True Then
-            cbhj += Form1.TextBox18.Text
+            cbhj += Val(Form1.TextBox18.Text)
         End If
         Form1.TextBox20.Text = cbhj / 10000
         jiagexinxi()
@@ -103,22 +102,22 @@ Partial Module 页面4函数
 
         '除钢构
         If Form1.CheckBox9.Checked = True Then
-            bjhj += Form1.TextBox25.Text
+            bjhj += Val(Form1.TextBox25.Text)
         End If
         If Form1.CheckBox13.Checked = True Then
-            bjhj += Form1.TextBox23.Text
+            bjhj += Val(Form1.TextBox23.Text)
         End If
         If Form1.CheckBox12.Checked = True Then
-            bjhj += Form1.TextBox22.Text
+            bjhj += Val(Form1.TextBox22.Text)
         End If
         If Form1.CheckBox11.Checked = True Then
-            bjhj += Form1.TextBox27.Text
+            bjhj += Val(Form1.TextBox27.Text)
         End If
         If Form1.CheckBox10.Checked = True Then
-            bjhj += Form1.TextBox26.Text
+            bjhj += Val(Form1.TextBox26.Text)
         End If
         If Form1.CheckBox8.Checked = True Then
-            bjhj += Form1.TextBox24.Text
+            bjhj += Val(Form1.TextBox24.Text)
         End If
         Form1.TextBox21.Text = bjhj / 10000
         jiagexinxi()

@@ -1,7 +1,7 @@
 Partial Module 参数输出
     Sub wordshuchu()
-        ' Every error after this line is skipped silently; only the Word startup check below reads
-        ' Err, so a failed cell write leaves that cell blank.
+        ' Every error after this line is skipped silently; only the Word startup check and the save
+        ' below read Err, so a failed cell write leaves that cell blank.
         On Error Resume Next
         Dim range1
         Dim table As Object
@@ -176,6 +176,8 @@ Partial Module 参数输出
         End If
         ' The file goes to the program's startup folder under a fixed name, so every run writes to
         ' the same path.
-        newdoc.SaveAs(Application.StartupPath & "\气箱脉冲袋除尘器参数.doc") : range1 = Nothing : table = Nothing : newdoc = Nothing : newdoc.Close() : wdapp.Quit() : wdapp = Nothing : Beep()
+        Err.Clear()
+        newdoc.SaveAs(Application.StartupPath & "\气箱脉冲袋除尘器参数.doc") : range1 = Nothing : table = Nothing : newdoc.Close() : newdoc = Nothing : wdapp.Quit() : wdapp = Nothing
+        If Err.Number <> 0 Then MsgBox("文件保存失败：" & Err.Description, , "外部程序调用提示") Else Beep()
     End Sub
 End Module

@@ -432,31 +432,31 @@ Module 初始化函数
             ' GetRows returns a (field, row) array of 18 fields, so Length / 18 is the row count.
             ' With 40 sheet rows there are 720 elements and the loop runs 0 to 39.
             For wubgb = 0 To (y.length / 18) - 1
-                ' Rows with an empty model are skipped, but the slot index still follows the
-                ' source row. Only ccqxuhao and ccqbiaozhungeshu count the rows actually kept.
+                ' Rows with an empty model are skipped, and each kept row takes the next slot, so
+                ' slot n is grid row n.
                 If y(0, wubgb) Is DBNull.Value = False Then
                     ' The counter is incremented from whatever value it holds on entry, so it must
                     ' be zero before this routine runs.
                     ccqbiaozhungeshu = ccqbiaozhungeshu + 1
-                    ccqbiaozhuncanshu(wubgb).ccqxuhao = ccqbiaozhungeshu
-                    ccqbiaozhuncanshu(wubgb).ccqxinghao = y(0, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfenglang1 = y(1, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfenglang2 = y(2, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfenglang3 = y(3, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfengsu1 = y(4, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfengsu2 = y(5, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqfengsu3 = y(6, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqguolvmianji = y(7, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqshangxiangtishuliang = y(8, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqlvdaishuliang = y(9, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqmianchongfshuliang = y(10, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqmianchongfguige = y(11, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqlvdaizhijing = y(12, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqlvdaichangdu = y(13, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqdantiaolvdaimianji = y(14, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqganghao = y(15, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqhuidoushul = y(16, wubgb)
-                    ccqbiaozhuncanshu(wubgb).ccqlieshu = y(17, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqxuhao = ccqbiaozhungeshu
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqxinghao = y(0, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang1 = y(1, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang2 = y(2, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang3 = y(3, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu1 = y(4, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu2 = y(5, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu3 = y(6, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqguolvmianji = y(7, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqshangxiangtishuliang = y(8, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaishuliang = y(9, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfshuliang = y(10, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfguige = y(11, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaizhijing = y(12, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaichangdu = y(13, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqdantiaolvdaimianji = y(14, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqganghao = y(15, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqhuidoushul = y(16, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlieshu = y(17, wubgb)
                 End If
             Next
 

@@ -1,7 +1,7 @@
 Partial Module 报价配置输出
     Sub baojiapeizhishuchuword()
-        ' Every later COM or grid error is skipped silently, so the check after Documents.Add is
-        ' the only place a failure is reported.
+        ' Every later COM or grid error is skipped silently, so the checks after Documents.Add and
+        ' after the save are the only places a failure is reported.
         On Error Resume Next
         Dim Row, count, nrows As Integer
         Dim myword, mydoc, mytable, myrange As Object '声明为变量
@@ -89,14 +89,15 @@ Partial Module 报价配置输出
             myword = Nothing
             wap = Nothing
         Else
+            Err.Clear()
             myword.SaveAs(Application.StartupPath & "\气箱脉冲除尘器报价配置表.doc")
             mydoc = Nothing
             mytable = Nothing
-            myword = Nothing
             myword.Close()
+            myword = Nothing
             wap.Quit()
             wap = Nothing
-            Beep()
+            If Err.Number <> 0 Then MsgBox("文件保存失败：" & Err.Description, , "外部程序调用提示") Else Beep()
         End If
     End Sub
 End Module

@@ -47,7 +47,13 @@ Partial Module 报价配置输出
         OPs(1) = 0
         OPs(2) = 0
 
+        Err.Clear()
         table = dake.ActiveDocument.Utility.GetPoint(, vbCr & "请指定[成本配置表格]原点:")
+        If Err.Number <> 0 Then
+            ' The pick was cancelled: nothing is drawn.
+            Form1.TopMost = True
+            Exit Sub
+        End If
 
         OPs(0) = table(0)
         OPs(1) = table(1)

@@ -141,9 +141,8 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox25.Text
             Else
-                ' Dividing the text box string forces a numeric conversion, so empty or
-                ' non-numeric text raises an error here.
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox25.Text / 10000, "0.0000")
+                ' Val reads the text box, so empty or non-numeric text counts as 0.
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox25.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox13.Checked = True Then
@@ -154,7 +153,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox23.Text
             Else
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox23.Text / 10000, "0.0000")
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox23.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox12.Checked = True Then
@@ -165,7 +164,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox22.Text
             Else
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox22.Text / 10000, "0.0000")
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox22.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox11.Checked = True Then
@@ -176,7 +175,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox27.Text
             Else
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox27.Text / 10000, "0.0000")
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox27.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox10.Checked = True Then
@@ -187,7 +186,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox26.Text
             Else
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox26.Text / 10000, "0.0000")
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox26.Text) / 10000, "0.0000")
             End If
         End If
         If Form1.CheckBox8.Checked = True Then
@@ -198,7 +197,7 @@ Partial Module 报价配置输出
             If zongjiadanwei = 1 Then
                 xlsheet.Cells(j, 7).Value = Form1.TextBox24.Text
             Else
-                xlsheet.Cells(j, 7).Value = Format(Form1.TextBox24.Text / 10000, "0.0000")
+                xlsheet.Cells(j, 7).Value = Format(Val(Form1.TextBox24.Text) / 10000, "0.0000")
             End If
         End If
         j = j + 1

@@ -28,7 +28,13 @@ Partial Module 报价配置输出
         i(1) = 0
         i(2) = 0
         Dim a
+        Err.Clear()
         a = myacad.ActiveDocument.Utility.GetPoint(, vbCr & "请指定[成本价格表格]原点:")
+        If Err.Number <> 0 Then
+            ' The pick was cancelled: nothing is drawn.
+            Form1.TopMost = True
+            Exit Sub
+        End If
         ' The origin is floored to whole units, so all grid lines sit on integer coordinates.
         a(0) = Int(a(0))
         a(1) = Int(a(1))
@@ -453,7 +459,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox32.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox32.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If
@@ -482,7 +488,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox33.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox33.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If
@@ -511,7 +517,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox34.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox34.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If
@@ -539,7 +545,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox17.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox17.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If
@@ -568,7 +574,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox19.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox19.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If
@@ -596,7 +602,7 @@ Partial Module 报价配置输出
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             Else
-                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox18.Text / 10000, "0.0000"), k, 5)
+                ent = myacad.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox18.Text) / 10000, "0.0000"), k, 5)
                 layerinfo = ent
                 layerinfo.Layer = "6文字层"
             End If

@@ -46,9 +46,15 @@ Partial Module 报价配置输出
         r1(1) = 0
         r1(2) = 0
 
+        Err.Clear()
         With acadapp.ActiveDocument.Utility
             point1 = .GetPoint(, vbCr & "请指定[报价价格表格]原点:")
         End With
+        If Err.Number <> 0 Then
+            ' The pick was cancelled: nothing is drawn.
+            Form1.TopMost = True
+            Exit Sub
+        End If
         ' Int rounds down to whole units. This keeps every grid y a whole number, so the bottom y
         ' later fits in an Integer.
         point1(0) = Int(point1(0))
@@ -387,7 +393,7 @@ Partial Module 报价配置输出
                 acT = acadapp.ActiveDocument.ModelSpace.AddText(Form1.TextBox25.Text, r3, 5)
                 acT.Layer = "6文字层"
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox25.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox25.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If
@@ -407,7 +413,7 @@ Partial Module 报价配置输出
                 acT = acadapp.ActiveDocument.ModelSpace.AddText(Form1.TextBox23.Text, r3, 5)
                 acT.Layer = "6文字层"
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox23.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox23.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If
@@ -429,7 +435,7 @@ Partial Module 报价配置输出
                 acT.Layer = "6文字层"
 
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox22.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox22.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If
@@ -450,7 +456,7 @@ Partial Module 报价配置输出
                 acT.Layer = "6文字层"
 
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox27.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox27.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If
@@ -471,7 +477,7 @@ Partial Module 报价配置输出
                 acT.Layer = "6文字层"
 
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox26.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox26.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If
@@ -492,7 +498,7 @@ Partial Module 报价配置输出
                 acT.Layer = "6文字层"
 
             Else
-                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Form1.TextBox24.Text / 10000, "0.0000"), r3, 5)
+                acT = acadapp.ActiveDocument.ModelSpace.AddText(Format(Val(Form1.TextBox24.Text) / 10000, "0.0000"), r3, 5)
                 acT.Layer = "6文字层"
 
             End If

@@ -1,7 +1,7 @@
 Partial Module 报价配置输出
     Public Sub chengbenpeizhishuchuword()
-        ' Errors from here on do not stop the routine. A failing Word call is skipped silently.
-        ' Only the check after Documents.Add ends early.
+        ' Errors from here on do not stop the routine. A failing Word call is skipped silently, but
+        ' a failed save is reported. Only the check after Documents.Add ends early.
         On Error Resume Next
         Dim i, j, selectedrowsum As Integer
         Dim wordapp, wordTableRange, wordTable
@@ -117,14 +117,15 @@ Partial Module 报价配置输出
             wordapp = Nothing
         Else
             '保存
+            Err.Clear()
             vTemp.SaveAs(Application.StartupPath & "\气箱脉冲除尘器成本配置表.doc")
             wordTableRange = Nothing
             wordTable = Nothing
-            vTemp = Nothing
             vTemp.Close()
+            vTemp = Nothing
             wordapp.Quit()
             wordapp = Nothing '关闭word程序
-            Beep()
+            If Err.Number <> 0 Then MsgBox("文件保存失败：" & Err.Description, , "外部程序调用提示") Else Beep()
         End If
     End Sub
 
