@@ -37,7 +37,7 @@ Partial Module 报价配置输出
         pt1(0) = p20(0)
         pt1(1) = p20(1)
         pt1(2) = p20(2)
-        Dim jsn As Integer
+        Dim jsn As Double
         ' Header x positions are offsets from the picked x. With x0 = 100, headers sit at 101,
         ' 117, 157, 184, 202 and 224, and jsn ends at x0 + 154.
         jsn = p20(0) + 1

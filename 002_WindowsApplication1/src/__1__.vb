@@ -116,9 +116,9 @@ Module 页面1函数
     ''' ccqlsbiaozhuncanshu, so the grid must keep rows in the order ccqchaxun filled them.
     ''' </summary>
     Public Sub ccqchaxunxuanze()
-        ' Any error, such as having no current cell, is skipped and the next statement runs.
+        ' Any error is skipped and the next statement runs; with no current cell nothing changes.
         On Error Resume Next
-        If Form1.DataGridView1.CurrentCell.RowIndex <> -1 Then
+        If Form1.DataGridView1.CurrentCell IsNot Nothing AndAlso Form1.DataGridView1.CurrentCell.RowIndex <> -1 Then
             Form1.HScrollBar1.Enabled = True
             Form1.TextBox6.Enabled = True
             Form1.TextBox7.Text = Int(变量定义.ccqlsbiaozhuncanshu(Form1.DataGridView1.CurrentCell.RowIndex).ccqfenglang2)

@@ -129,7 +129,7 @@ Partial Module 页面4函数
                     For j As Integer = 1 To gzbmingcheng(i, 0, 1)
                         If Form1.DataGridView4.Rows.Item(i).Cells(3).Value = gzbmingcheng(i, j, 0) Then
                             Form1.DataGridView4.Rows.Item(i).Cells(1).Value = True
-                            Form1.DataGridView4.Rows.Item(i).Cells(4).Value = gzbmingcheng(i, 1, 1)
+                            Form1.DataGridView4.Rows.Item(i).Cells(4).Value = gzbmingcheng(i, j, 1)
                             ' The count per ccqmianchongfshuliang is multiplied by
                             ' ccqshangxiangtishuliang and ccqlieshu, the same way as the bag
                             ' count.

@@ -487,6 +487,7 @@ Module 初始化函数
         ' This is the only Err check in the routine. A failure to start Excel or to open the file
         ' skips all table and settings loading below.
         If Err.Number <> 0 Then
+            filedoce.Quit()
             Err.Clear()
             MsgBox("不能运行Excel，请检查是否安装了Excel")
         Else

@@ -59,7 +59,7 @@ Partial Module 报价配置输出
         OPs(1) = table(1)
         OPs(2) = table(2)
 
-        Dim BBE As Integer
+        Dim BBE As Double
 
 
         '序号单元格
