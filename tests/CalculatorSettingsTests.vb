@@ -1,9 +1,9 @@
 Imports Calculator = WindowsApplication1
 
-''' <summary>Jobs D5, D6 and D11 to D14: the design list and its file, settings, the price page, dialogs, status bar.</summary>
+''' <summary>The design list and its file, settings, the price page, dialogs, status bar.</summary>
 Public Class CalculatorSettingsTests
     <Fact>
-    Public Sub D5_design_list_add_overwrite_select_and_delete()
+    Public Sub Design_list_add_overwrite_select_and_delete()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 0)
         Ui.Run(Sub() form.Button6.PerformClick())
@@ -26,7 +26,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D5_D6_designs_saved_to_facs_wtl_come_back_with_their_inputs_and_prices()
+    Public Sub Designs_saved_to_facs_wtl_come_back_with_their_inputs_and_prices()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 0)
         Ui.Run(Sub() form.Button6.PerformClick())
@@ -59,7 +59,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D6_a_save_that_cannot_write_facs_wtl_says_so()
+    Public Sub A_save_that_cannot_write_facs_wtl_says_so()
         Dim target = Path.Combine(DesignCalculator.Folder, "facs.wtl")
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 0)
@@ -77,7 +77,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D11_the_CAD_version_chosen_is_saved_and_read_at_the_next_start()
+    Public Sub The_CAD_version_chosen_is_saved_and_read_at_the_next_start()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.AutoCad2010ToolStripMenuItem.PerformClick()
@@ -97,7 +97,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D11_general_settings_are_edited_saved_and_read_at_the_next_start()
+    Public Sub General_settings_are_edited_saved_and_read_at_the_next_start()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.通用参数设置ToolStripMenuItem1.PerformClick()
@@ -124,7 +124,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D12_price_page_shown_with_default_and_update_on_both_sides()
+    Public Sub Price_page_shown_with_default_and_update_on_both_sides()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
         Ui.Run(Sub()
@@ -154,7 +154,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D12_a_typed_rate_recomputes_its_fee_and_the_total_but_a_pricing_run_does_not_change()
+    Public Sub A_typed_rate_recomputes_its_fee_and_the_total_but_a_pricing_run_does_not_change()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
         Dim before As String() = Nothing
@@ -184,7 +184,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D4_update_quote_after_a_changed_parameter()
+    Public Sub Update_quote_after_a_changed_parameter()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
         Ui.Run(Sub()
@@ -199,7 +199,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D13_help_dialogs_disable_the_window_until_closed()
+    Public Sub Help_dialogs_disable_the_window_until_closed()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    For Each item In {form.程序说明ToolStripMenuItem, form.关于ToolStripMenuItem}
@@ -214,7 +214,7 @@ Public Class CalculatorSettingsTests
     End Sub
 
     <Fact>
-    Public Sub D14_status_bar_keeps_the_window_on_top_and_tells_the_row_of_each_page()
+    Public Sub Status_bar_keeps_the_window_on_top_and_tells_the_row_of_each_page()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    Dim onTop = form.TopMost

@@ -1,10 +1,10 @@
 Imports NPOI.HSSF.UserModel
 Imports Calculator = WindowsApplication1
 
-''' <summary>Jobs D1 to D4 and pricing: the start, the lookups and the design report.</summary>
+''' <summary>The start, the lookups, the design report and pricing.</summary>
 Public Class CalculatorStartTests
     <Fact>
-    Public Sub D1_start_loads_the_models_and_price_tables_behind_the_licence_notice()
+    Public Sub Start_loads_the_models_and_price_tables_behind_the_licence_notice()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    Assert.Contains(Ui.Shown, Function(m) m.StartsWith("请检查授权是否正确|授权使用日期到"))
@@ -35,7 +35,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D1_a_model_row_left_empty_is_skipped_and_the_models_after_it_move_up()
+    Public Sub A_model_row_left_empty_is_skipped_and_the_models_after_it_move_up()
         Dim data = Path.Combine(DesignCalculator.Folder, "jbcs.dll")
         Dim original = File.ReadAllBytes(data)
         Try
@@ -60,7 +60,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D2_query_lists_models_within_the_deviation()
+    Public Sub Query_lists_models_within_the_deviation()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.TextBox1.Text = "1" : form.TextBox2.Text = "1"
@@ -88,7 +88,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D2_a_match_sets_the_slider_and_a_double_click_designs_and_prices_it()
+    Public Sub A_match_sets_the_slider_and_a_double_click_designs_and_prices_it()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.Button1.PerformClick()
@@ -110,7 +110,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D3_standard_model_click_interpolates_and_double_click_designs_it()
+    Public Sub Standard_model_click_interpolates_and_double_click_designs_it()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.DataGridView2.CurrentCell = form.DataGridView2.Rows(5).Cells(1)
@@ -134,7 +134,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D4_the_report_follows_the_design_rules()
+    Public Sub The_report_follows_the_design_rules()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
         Ui.Run(Sub()
@@ -153,7 +153,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D4_double_clicks_derive_airflow_speed_and_area_from_the_other_two()
+    Public Sub Double_clicks_derive_airflow_speed_and_area_from_the_other_two()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 1)
         Ui.Run(Sub()
@@ -172,7 +172,7 @@ Public Class CalculatorStartTests
     End Sub
 
     <Fact>
-    Public Sub D4_typing_the_airflow_refreshes_the_report_and_the_hull_hopper_counts_per_column()
+    Public Sub Typing_the_airflow_refreshes_the_report_and_the_hull_hopper_counts_per_column()
         Dim form = DesignCalculator.Start()
         DesignCalculator.ChooseStandardModel(form, 6)
         Ui.Run(Sub()

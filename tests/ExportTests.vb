@@ -2,7 +2,7 @@ Imports NPOI.HSSF.UserModel
 Imports NPOI.XWPF.UserModel
 Imports Calculator = WindowsApplication1
 
-''' <summary>Jobs D7 to D10: the fifteen exports of the 设计 menu, answered No (save), and the tools.</summary>
+''' <summary>The fifteen exports of the 设计 menu, answered No (save), and the tools.</summary>
 Public Class ExportTests
     Private Shared Function Export(item As Func(Of Calculator.Form1, ToolStripMenuItem), file As String, Optional prepare As Action(Of Calculator.Form1) = Nothing) As String
         Dim target = Path.Combine(DesignCalculator.Folder, file)
@@ -79,7 +79,7 @@ Public Class ExportTests
     End Function
 
     <Fact>
-    Public Sub D7_parameters_to_Word_Excel_and_CAD()
+    Public Sub Parameters_to_Word_Excel_and_CAD()
         Dim word = WordTexts(Export(Function(f) f.参数输出WrodToolStripMenuItem, "气箱脉冲袋除尘器参数.doc"))
         Assert.Equal("除尘器技术性能参数表", word(0))
         Assert.Contains("PPW32-4", word)
@@ -96,7 +96,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub D8_cost_and_quote_configurations_to_Word_Excel_and_CAD()
+    Public Sub Cost_and_quote_configurations_to_Word_Excel_and_CAD()
         Dim word = WordTexts(Export(Function(f) f.价格输出WrodToolStripMenuItem, "气箱脉冲除尘器成本配置表.doc"))
         Assert.Equal("气箱脉冲除尘器成本配置表", word(0))
         Assert.Contains("滤袋", word)
@@ -116,7 +116,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub D9_cost_and_quote_prices_to_Word_Excel_and_CAD()
+    Public Sub Cost_and_quote_prices_to_Word_Excel_and_CAD()
         Dim word = WordTexts(Export(Function(f) f.成本导出WordToolStripMenuItem, "气箱脉冲除尘器成本报价表.doc"))
         Assert.Equal("气箱脉冲除尘器分项成本报价表", word(0))
         Assert.Contains("34255", word)
@@ -145,7 +145,7 @@ Public Class ExportTests
     End Sub
 
     <Fact>
-    Public Sub D10_tools_start_the_converter_and_the_airflow_tool_and_end_with_the_window()
+    Public Sub Tools_start_the_converter_and_the_airflow_tool_and_end_with_the_window()
         Dim form = DesignCalculator.Start()
         Ui.Run(Sub()
                    form.压强换算工具ToolStripMenuItem.PerformClick()

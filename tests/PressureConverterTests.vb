@@ -1,8 +1,8 @@
 Imports Converter = 气压单位换算
 
 ''' <summary>
-''' Jobs P1 to P4 of the pressure unit converter, through its own Form1 and huansuan1. P5, the web
-''' link, has no test: this Mono never starts the browser (see README).
+''' The pressure unit converter, through its own Form1 and huansuan1. The web link has no test:
+''' this Mono never starts the browser (see README).
 ''' </summary>
 Public Class PressureConverterTests
     Private Shared Function Start() As Converter.Form1
@@ -16,7 +16,7 @@ Public Class PressureConverterTests
     End Function
 
     <Fact>
-    Public Sub P1_start_lists_eight_units_each_converted_from_one()
+    Public Sub Start_lists_eight_units_each_converted_from_one()
         Dim form = Start()
         Ui.Run(Sub()
                    Dim grid = form.DataGridView1
@@ -36,7 +36,7 @@ Public Class PressureConverterTests
     End Sub
 
     <Fact>
-    Public Sub P2_editing_an_input_recomputes_only_that_row()
+    Public Sub Editing_an_input_recomputes_only_that_row()
         Dim form = Start()
         Ui.Run(Sub()
                    Dim grid = form.DataGridView1
@@ -65,7 +65,7 @@ Public Class PressureConverterTests
     End Sub
 
     <Fact>
-    Public Sub P3_the_check_box_keeps_the_window_on_top()
+    Public Sub The_check_box_keeps_the_window_on_top()
         Dim form = Start()
         Ui.Run(Sub()
                    Ui.Raise(form.CheckBox1, "OnClick", EventArgs.Empty)
@@ -77,7 +77,7 @@ Public Class PressureConverterTests
     End Sub
 
     <Fact>
-    Public Sub P4_result_columns_keep_their_share_of_the_width()
+    Public Sub Result_columns_keep_their_share_of_the_width()
         Dim form = Start()
         Ui.Run(Sub()
                    Dim widths = Enumerable.Range(2, 8).Select(Function(c) form.DataGridView1.Columns(c).Width).ToArray()
