@@ -103,9 +103,9 @@ Partial Public Class Form1
 
         Else
 
-            ' Style 4 shows Yes and No buttons; nothing is saved unless Yes is chosen.
-            MSG = MsgBox("将要保存设计参数，之前参数将被覆盖！", 4, "设计参数保存")
-            If MSG = 6 Then '按下是按钮后的值
+            ' Nothing is saved unless Yes is chosen.
+            MSG = MsgBox("将要保存设计参数，之前参数将被覆盖！", vbYesNo, "设计参数保存")
+            If MSG = vbYes Then '按下是按钮后的值
                 jisuancanbaocun()
                 If Err.Number <> 0 Then MsgBox("设计参数保存失败：" & Err.Description, , "设计参数保存")
             End If
@@ -119,8 +119,8 @@ Partial Public Class Form1
         ' replaced. The first load skips the prompt.
         If kaishi = True Then
 
-            MSG = MsgBox("将要读取设计参数，当前参数将被覆盖！", 4, "设计参数读取")
-            If MSG = 6 Then '按下是按钮后的值
+            MSG = MsgBox("将要读取设计参数，当前参数将被覆盖！", vbYesNo, "设计参数读取")
+            If MSG = vbYes Then '按下是按钮后的值
                 ' This read comes before the row index is used, so both calls below take the row
                 ' current after the read.
                 jisuancanshuduqu()

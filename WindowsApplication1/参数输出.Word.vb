@@ -3,9 +3,9 @@ Partial Module 参数输出
         ' Every error after this line is skipped silently; only the Word startup check and the save
         ' below read Err, so a failed cell write leaves that cell blank.
         On Error Resume Next
-        Dim range1
+        Dim tableRange
         Dim table As Object
-        Dim rang2
+        Dim titleRange
         Dim a, c As Integer
         Dim newdoc As Object
         Dim wdapp As Object
@@ -16,13 +16,13 @@ Partial Module 参数输出
             MsgBox("不能运行Word,请检查是否安装了Word")
             Exit Sub
         End If
-        rang2 = newdoc.Range(0, 0)
-        rang2.InsertBefore("除尘器技术性能参数表")
-        rang2.Font.Size = 16
-        rang2.ParagraphFormat.Alignment = 1
+        titleRange = newdoc.Range(0, 0)
+        titleRange.InsertBefore("除尘器技术性能参数表")
+        titleRange.Font.Size = 16
+        titleRange.ParagraphFormat.Alignment = 1
         ' The title above is 10 characters long, so position 10 puts the table directly after it.
         ' Change this offset if the title text changes.
-        range1 = newdoc.Range(10, 10)
+        tableRange = newdoc.Range(10, 10)
         ' 20 rows is the header plus 19 parameter rows. The 21st row is for the one-room cleaning
         ' speed, so this condition must stay identical to the one guarding that row below.
         If ccqjisuan.ccqlieshu * ccqjisuan.ccqshangxiangtishuliang > 1 And ccqyishiqinghui = True Then
@@ -30,7 +30,7 @@ Partial Module 参数输出
         Else
             c = 20
         End If
-        table = newdoc.Tables.Add(range1, c, 4)
+        table = newdoc.Tables.Add(tableRange, c, 4)
         table.columns(1).Width = 40
         table.columns(2).Width = 120
         table.columns(3).Width = 50
@@ -162,14 +162,13 @@ Partial Module 参数输出
         table.Cell(a, 1).Range.InsertAfter(a - 1)
         table.Cell(a, 2).Range.InsertAfter("清灰控制方式")
         table.Cell(a, 4).Range.InsertAfter("定时控制、手动控制")
-        Dim foo As Integer
-        foo = MsgBox("操作成功，是否打开Word？", vbYesNo, "外部程序调用提示")
-        ' 6 is the Yes answer. Word is then left open and visible for the user, and nothing is
-        ' saved.
-        If foo = 6 Then
+        Dim answer As Integer
+        answer = MsgBox("操作成功，是否打开Word？", vbYesNo, "外部程序调用提示")
+        ' On Yes, Word is left open and visible for the user, and nothing is saved.
+        If answer = vbYes Then
             newdoc.Application.WindowState = 3
             newdoc.Application.Visible = True
-            range1 = Nothing
+            tableRange = Nothing
             table = Nothing : newdoc = Nothing
             wdapp = Nothing
             Exit Sub
@@ -177,7 +176,7 @@ Partial Module 参数输出
         ' The file goes to the program's startup folder under a fixed name, so every run writes to
         ' the same path.
         Err.Clear()
-        newdoc.SaveAs(Application.StartupPath & "\气箱脉冲袋除尘器参数.doc") : range1 = Nothing : table = Nothing : newdoc.Close() : newdoc = Nothing : wdapp.Quit() : wdapp = Nothing
+        newdoc.SaveAs(Application.StartupPath & "\气箱脉冲袋除尘器参数.doc") : tableRange = Nothing : table = Nothing : newdoc.Close() : newdoc = Nothing : wdapp.Quit() : wdapp = Nothing
         If Err.Number <> 0 Then MsgBox("文件保存失败：" & Err.Description, , "外部程序调用提示") Else Beep()
     End Sub
 End Module

@@ -9,8 +9,8 @@ Partial Module 报价配置输出
         End If
         On Error GoTo 0
         Dim xlssheet = xlsBook.Sheets("sheet1")
-        Dim ipjs As Integer
-        ipjs = 0
+        Dim selectedRows As Integer
+        selectedRows = 0
         xlssheet.Range("A2:I2").Merge()
         xlssheet.Rows("2:2").RowHeight = 26
         xlssheet.Cells(2, 1).Value = "气箱脉冲除尘器分项成本报价表"
@@ -30,42 +30,42 @@ Partial Module 报价配置输出
             ' The row-count loop and the component-writing loop must test the same checkbox
             ' column, or the bordered block will not match the rows written.
             If Form1.DataGridView4.Rows(i).Cells(1).Value Then
-                ipjs = ipjs + 1
+                selectedRows = selectedRows + 1
             End If
         Next
-        ' ipjs counts every row between the header and the total except the subtotal. The table
-        ' therefore spans rows 2 to ipjs+5: the title, the header, the components, the subtotal,
+        ' selectedRows counts every row between the header and the total except the subtotal. The table
+        ' therefore spans rows 2 to selectedRows+5: the title, the header, the components, the subtotal,
         ' the optional costs and the total. For example, 3 components and 2 checked costs end at
         ' row 10.
-        If Form1.CheckBox2.Checked Then ipjs = ipjs + 1
-        If Form1.CheckBox3.Checked Then ipjs = ipjs + 1
-        If Form1.CheckBox4.Checked Then ipjs = ipjs + 1
-        If Form1.CheckBox5.Checked Then ipjs = ipjs + 1
-        If Form1.CheckBox6.Checked Then ipjs = ipjs + 1
-        If Form1.CheckBox7.Checked Then ipjs = ipjs + 1
+        If Form1.CheckBox2.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox3.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox4.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox5.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox6.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox7.Checked Then selectedRows = selectedRows + 1
 
         xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(2, 9)).Borders(2).LineStyle = 1
 
         ' This range runs to column 10 so that the left border of column J closes the right edge
         ' of column I.
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 10)).Borders(1).LineStyle = 1
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).Borders(3).LineStyle = 1
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).Borders(4).LineStyle = 1
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 10)).Borders(1).LineStyle = 1
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).Borders(3).LineStyle = 1
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).Borders(4).LineStyle = 1
 
 
-        xlssheet.Rows("3:" & ipjs + 5).RowHeight = 20
+        xlssheet.Rows("3:" & selectedRows + 5).RowHeight = 20
         ' This must follow the line above, which sets every table row to 20, including the header.
         xlssheet.Rows("3:3").RowHeight = 25
 
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).Font.Name = "宋体"
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).Font.Size = 12
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).Font.Name = "宋体"
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).Font.Size = 12
 
         ' This overrides the size 12 set just above, for the title row only.
         xlssheet.Range("A2:I2").Font.Size = 16
         ' -4108 is Excel's centre alignment. It is applied to the whole table, and the label cells
         ' below override it.
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).HorizontalAlignment = -4108
-        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(ipjs + 5, 9)).VerticalAlignment = -4108
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).HorizontalAlignment = -4108
+        xlssheet.Range(xlssheet.Cells(2, 1), xlssheet.Cells(selectedRows + 5, 9)).VerticalAlignment = -4108
 
 
         Dim hs As Integer = 3
@@ -227,8 +227,7 @@ Partial Module 报价配置输出
         xlssheet.Cells(hs, 8).HorizontalAlignment = -4131
 
 
-        ' Style 4 shows Yes and No buttons.
-        Dim answer As Integer = MsgBox("操作成功，是否打开Excel？", 4, "外部程序调用提示")
+        Dim answer As Integer = MsgBox("操作成功，是否打开Excel？", vbYesNo, "外部程序调用提示")
         If answer = vbYes Then
             xlsApp.Application.WindowState = 3
             xlsApp.Application.Visible = True

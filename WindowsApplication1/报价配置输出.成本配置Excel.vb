@@ -6,7 +6,7 @@ Partial Module 报价配置输出
         Dim iRows As Integer
         Dim K1, K2 As Integer
         Dim mb As Integer
-        Dim s As Integer
+        Dim selectedRows As Integer
         Dim a1 As Object
         ' Errors are suppressed only while Excel is started; a failure shows the message and exits
         ' before anything is written.
@@ -28,25 +28,25 @@ Partial Module 报价配置输出
         osheet.Columns("F:F").ColumnWidth = 10
         osheet.Columns("G:G").ColumnWidth = 15
 
-        ' Count the ticked rows first so the bordered and formatted block, rows 2 to s+3, is sized
+        ' Count the ticked rows first so the bordered and formatted block, rows 2 to selectedRows+3, is sized
         ' before any data is written. This test must match the one in the fill loop below.
         For I = 0 To Form1.DataGridView4.RowCount - 1
             If Form1.DataGridView4.Rows(I).Cells(1).Value Then
-                s += 1
+                selectedRows += 1
             End If
         Next
 
         osheet.Range(osheet.Cells(2, 1), osheet.Cells(2, 7)).Borders(2).LineStyle = 1
         ' Left lines run through column H so that column G also gets its right-hand line.
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 8)).Borders(1).LineStyle = 1
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).Borders(3).LineStyle = 1
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).Borders(4).LineStyle = 1
-        osheet.Rows("3:" & s + 3).RowHeight = 20
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).Font.Name = "宋体"
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).Font.Size = 12
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 8)).Borders(1).LineStyle = 1
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).Borders(3).LineStyle = 1
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).Borders(4).LineStyle = 1
+        osheet.Rows("3:" & selectedRows + 3).RowHeight = 20
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).Font.Name = "宋体"
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).Font.Size = 12
         osheet.Range("A2:G2").Font.Size = 16
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).HorizontalAlignment = -4108
-        osheet.Range(osheet.Cells(2, 1), osheet.Cells(s + 3, 7)).VerticalAlignment = -4108
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).HorizontalAlignment = -4108
+        osheet.Range(osheet.Cells(2, 1), osheet.Cells(selectedRows + 3, 7)).VerticalAlignment = -4108
 
         iRows = 3
         osheet.Cells(iRows, 1).Value = "序号"
@@ -74,9 +74,9 @@ Partial Module 报价配置输出
 
         ' OkOnly adds nothing to YesNo. Any answer other than Yes saves the workbook and quits
         ' Excel.
-        Dim i2 As Integer = MsgBox("操作成功，是否打开Excel？", MsgBoxStyle.YesNo + MsgBoxStyle.OkOnly, "外部程序调用提示")
+        Dim answer As Integer = MsgBox("操作成功，是否打开Excel？", MsgBoxStyle.YesNo + MsgBoxStyle.OkOnly, "外部程序调用提示")
 
-        If i2 = vbYes Then
+        If answer = vbYes Then
             xlApp.Application.WindowState = 3
             xlApp.Application.Visible = True
         Else

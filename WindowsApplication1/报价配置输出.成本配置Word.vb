@@ -5,25 +5,25 @@ Partial Module 报价配置输出
         On Error Resume Next
         Dim i, j, selectedrowsum As Integer
         Dim wordapp, wordTableRange, wordTable
-        Dim MsgBoxResult As Integer
-        Dim vTemp As Object
-        Dim vSel As Object
-        vTemp = ""
+        Dim answer As Integer
+        Dim worddoc As Object
+        Dim titleRange As Object
+        worddoc = ""
         '生成word文档,并指定
         '并将Form表单数据传送到word文档中.
         wordapp = CreateObject("Word.Application")
-        vTemp = wordapp.Documents.Add(, , , )
+        worddoc = wordapp.Documents.Add(, , , )
         If Err.Number <> 0 Then
             MsgBox("不能运行Word,请检查是否安装了Word")
             Exit Sub
         End If
-        vSel = vTemp.Range(0, 0)
-        vSel.InsertBefore("气箱脉冲除尘器成本配置表")
-        vSel.Font.Size = 16
-        vSel.ParagraphFormat.Alignment = 1
+        titleRange = worddoc.Range(0, 0)
+        titleRange.InsertBefore("气箱脉冲除尘器成本配置表")
+        titleRange.Font.Size = 16
+        titleRange.ParagraphFormat.Alignment = 1
         ' The title has 12 characters, so offset 12 places the table right after it. A new title
         ' needs a matching offset.
-        wordTableRange = vTemp.Range(12, 12)
+        wordTableRange = worddoc.Range(12, 12)
         selectedrowsum = 0
         ' The table's row count is fixed when it is created, so ticked rows are counted first. For
         ' example, 3 ticked rows give 4 table rows, counting the header.
@@ -35,7 +35,7 @@ Partial Module 报价配置输出
 
 
         'Add Table
-        wordTable = vTemp.Tables.Add(wordTableRange, selectedrowsum + 1, 7)
+        wordTable = worddoc.Tables.Add(wordTableRange, selectedrowsum + 1, 7)
 
         '定制表格样式
         wordTable.Columns(1).Width = 40
@@ -103,26 +103,26 @@ Partial Module 报价配置输出
             End With
 
         Next
-        MsgBoxResult = MsgBox("操作成功，是否打开Word？", vbYesNo, "外部程序调用提示")
+        answer = MsgBox("操作成功，是否打开Word？", vbYesNo, "外部程序调用提示")
         ' Yes leaves Word open and visible. No saves the document beside the program and quits
         ' Word.
-        If MsgBoxResult = vbYes Then
+        If answer = vbYes Then
             '打开word.
-            vTemp.Application.WindowState = 3
-            vTemp.Application.Visible = True '打开wordapp
+            worddoc.Application.WindowState = 3
+            worddoc.Application.Visible = True '打开wordapp
 
             wordTableRange = Nothing
             wordTable = Nothing
-            vTemp = Nothing
+            worddoc = Nothing
             wordapp = Nothing
         Else
             '保存
             Err.Clear()
-            vTemp.SaveAs(Application.StartupPath & "\气箱脉冲除尘器成本配置表.doc")
+            worddoc.SaveAs(Application.StartupPath & "\气箱脉冲除尘器成本配置表.doc")
             wordTableRange = Nothing
             wordTable = Nothing
-            vTemp.Close()
-            vTemp = Nothing
+            worddoc.Close()
+            worddoc = Nothing
             wordapp.Quit()
             wordapp = Nothing '关闭word程序
             If Err.Number <> 0 Then MsgBox("文件保存失败：" & Err.Description, , "外部程序调用提示") Else Beep()

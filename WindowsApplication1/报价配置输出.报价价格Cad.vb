@@ -14,9 +14,9 @@ Partial Module 报价配置输出
         Dim acadapp, acT, acLine As Object
         Dim i, j As Integer
         Dim r1(0 To 2), r2(0 To 2), r3(0 To 2) As Double
-        Dim point1 As Object
-        Dim num, num1, num2 As Integer
-        Dim numy() As Integer
+        Dim origin As Object
+        Dim posx, partRows, costRows As Integer
+        Dim bottom() As Integer
 
         ' Attaches to a running AutoCAD whose ProgID ends in characters 2 and 3 of nm. If none is
         ' running, one is started below.
@@ -48,7 +48,7 @@ Partial Module 报价配置输出
 
         Err.Clear()
         With acadapp.ActiveDocument.Utility
-            point1 = .GetPoint(, vbCr & "请指定[报价价格表格]原点:")
+            origin = .GetPoint(, vbCr & "请指定[报价价格表格]原点:")
         End With
         If Err.Number <> 0 Then
             ' The pick was cancelled: nothing is drawn.
@@ -57,16 +57,16 @@ Partial Module 报价配置输出
         End If
         ' Int rounds down to whole units. This keeps every grid y a whole number, so the bottom y
         ' later fits in an Integer.
-        point1(0) = Int(point1(0))
-        point1(1) = Int(point1(1))
-        point1(1) = Int(point1(1))
-        r1(0) = point1(0)
-        r1(1) = point1(1)
-        r1(2) = point1(2)
-        ' num walks the header text x across the columns. It ends at origin+206, and the right
-        ' edge is num+23 = origin+229.
-        num = point1(0) + 1
-        r3(0) = num
+        origin(0) = Int(origin(0))
+        origin(1) = Int(origin(1))
+        origin(1) = Int(origin(1))
+        r1(0) = origin(0)
+        r1(1) = origin(1)
+        r1(2) = origin(2)
+        ' posx walks the header text x across the columns. It ends at origin+206, and the right
+        ' edge is posx+23 = origin+229.
+        posx = origin(0) + 1
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
 
@@ -74,32 +74,32 @@ Partial Module 报价配置输出
         ' lower line.
         acT = acadapp.ActiveDocument.ModelSpace.AddText("序号", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 16
-        r3(0) = num
+        posx = posx + 16
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("部件名称", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 40
-        r3(0) = num
+        posx = posx + 40
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("规格", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 27
-        r3(0) = num
+        posx = posx + 27
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("单位", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 18
-        r3(0) = num
+        posx = posx + 18
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("数量", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 17
-        r3(0) = num
+        posx = posx + 17
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         ' danjiadanwei = 1 shows unit prices in yuan; any other value shows ten-thousand yuan.
@@ -112,8 +112,8 @@ Partial Module 报价配置输出
             acT.Layer = "6文字层"
 
         End If
-        num = num + 26
-        r3(0) = num
+        posx = posx + 26
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         If zongjiadanwei = 1 Then
@@ -125,14 +125,14 @@ Partial Module 报价配置输出
 
         End If
 
-        num = num + 31
-        r3(0) = num
+        posx = posx + 31
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("厂家", r3, 5.5)
         acT.Layer = "6文字层"
-        num = num + 30
-        r3(0) = num
+        posx = posx + 30
+        r3(0) = posx
         r3(1) = r1(1) - 9.5
         r3(2) = r1(2)
         acT = acadapp.ActiveDocument.ModelSpace.AddText("备注", r3, 5.5)
@@ -144,54 +144,54 @@ Partial Module 报价配置输出
         acT = acadapp.ActiveDocument.ModelSpace.AddText("气箱脉冲除尘器配置价格表", r3, 7)
         acT.Layer = "6文字层"
 
-        r2(0) = point1(1)
-        r2(1) = point1(1)
+        r2(0) = origin(1)
+        r2(1) = origin(1)
         r2(2) = 0
 
         ' Top border. The earlier r2(0) value is overwritten here.
-        r2(0) = num + 23
+        r2(0) = posx + 23
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
-        r1(0) = point1(0)
-        r1(1) = point1(1) - 11
+        r1(0) = origin(0)
+        r1(1) = origin(1) - 11
         r1(2) = 0
-        r2(0) = num + 23
-        r2(1) = point1(1) - 11
+        r2(0) = posx + 23
+        r2(1) = origin(1) - 11
         r2(2) = 0
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
-        ' num1 counts checked component rows and num2 counts checked fee boxes. The grid and the
+        ' partRows counts checked component rows and costRows counts checked fee boxes. The grid and the
         ' vertical lines are sized from these counts, so they must match the rows drawn below.
         For j = 0 To Form1.DataGridView4.RowCount - 1
-            If Form1.DataGridView4.Rows(j).Cells(1).Value Then num1 = num1 + 1
+            If Form1.DataGridView4.Rows(j).Cells(1).Value Then partRows = partRows + 1
         Next j
-        If Form1.CheckBox9.Checked = True Then num2 = num2 + 1
-        If Form1.CheckBox13.Checked = True Then num2 = num2 + 1
-        If Form1.CheckBox12.Checked = True Then num2 = num2 + 1
-        If Form1.CheckBox11.Checked = True Then num2 = num2 + 1
-        If Form1.CheckBox10.Checked = True Then num2 = num2 + 1
-        If Form1.CheckBox8.Checked = True Then num2 = num2 + 1
+        If Form1.CheckBox9.Checked = True Then costRows = costRows + 1
+        If Form1.CheckBox13.Checked = True Then costRows = costRows + 1
+        If Form1.CheckBox12.Checked = True Then costRows = costRows + 1
+        If Form1.CheckBox11.Checked = True Then costRows = costRows + 1
+        If Form1.CheckBox10.Checked = True Then costRows = costRows + 1
+        If Form1.CheckBox8.Checked = True Then costRows = costRows + 1
 
         ' Draws one line per component row and one per fee row, plus one each for the subtotal and
         ' total rows. For example, 3 components and 2 fees draw 7 lines, and the bottom ends at
         ' top-88. r2(1) is left at that bottom y.
-        For i = 1 To num1 + num2 + 2
-            r1(0) = point1(0)
+        For i = 1 To partRows + costRows + 2
+            r1(0) = origin(0)
             r1(1) = r1(1) - 11
             r1(2) = 0
-            r2(0) = num + 23
+            r2(0) = posx + 23
             r2(1) = r2(1) - 11
             r2(2) = 0
             acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
             acLine.Layer = "2细线层"
         Next i
-        r3(1) = point1(1) - 9.5
-        r3(0) = point1(0)
+        r3(1) = origin(1) - 9.5
+        r3(0) = origin(0)
 
         ' i runs one ahead of the serial number, so serials print as i-1 starting from 1. After
-        ' the loop, i = num1+1.
+        ' the loop, i = partRows+1.
         i = 1
         For j = 0 To Form1.DataGridView4.RowCount - 1
             If Form1.DataGridView4.Rows(j).Cells(1).Value Then
@@ -248,29 +248,29 @@ Partial Module 报价配置输出
                 acT = acadapp.ActiveDocument.ModelSpace.AddText(Form1.DataGridView4.Rows(j).Cells(12).Value, r3, 5)
                 acT.Layer = "6文字层"
                 ' Returns to the left edge for the next row.
-                r3(0) = point1(0)
+                r3(0) = origin(0)
             End If
 
 
         Next j
 
 
-        ReDim numy(2)
-        ' numy(1) holds the bottom y used by all the vertical lines below.
-        numy(1) = r2(1)
-        r1(0) = point1(0)
-        r1(1) = point1(1)
-        r2(0) = point1(0)
+        ReDim bottom(2)
+        ' bottom(1) holds the bottom y used by all the vertical lines below.
+        bottom(1) = r2(1)
+        r1(0) = origin(0)
+        r1(1) = origin(1)
+        r2(0) = origin(0)
 
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         r1(0) = r1(0) + 12
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 12
-        ' Ends at the top of the subtotal row: bottom + (num2+2)*11 = top - 11*(num1+1). With 3
+        ' Ends at the top of the subtotal row: bottom + (costRows+2)*11 = top - 11*(partRows+1). With 3
         ' components and 2 fees that is top-44.
-        r2(1) = numy(1) + (num2 + 2) * 11
+        r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
@@ -278,67 +278,67 @@ Partial Module 报价配置输出
         ' Resumes the serial-column divider only across the fee rows, from the bottom of the
         ' subtotal row to the top of the total row. This leaves the subtotal and total rows
         ' undivided from x+12 to x+143.
-        r1(1) = point1(1) - (num1 + 2) * 11
+        r1(1) = origin(1) - (partRows + 2) * 11
         r2(0) = r2(0)
-        r2(1) = numy(1) + 11
+        r2(1) = bottom(1) + 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         ' The name, spec, unit and quantity dividers also stop above the subtotal row, so each fee
         ' label sits in one merged cell.
         r1(0) = r1(0) + 30
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 30
-        r2(1) = numy(1) + (num2 + 2) * 11
+        r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
 
         r1(0) = r1(0) + 40
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 40
-        r2(1) = numy(1) + (num2 + 2) * 11
+        r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
 
         r1(0) = r1(0) + 15
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 15
-        r2(1) = numy(1) + (num2 + 2) * 11
+        r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
 
         r1(0) = r1(0) + 20
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 20
-        r2(1) = numy(1) + (num2 + 2) * 11
+        r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         ' From the total-price column onward, the dividers run the full height of the table.
         r1(0) = r1(0) + 26
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 26
-        r2(1) = numy(1)
+        r2(1) = bottom(1)
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         r1(0) = r1(0) + 27
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 27
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         r1(0) = r1(0) + 22
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 22
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
         r1(0) = r1(0) + 37
-        r1(1) = point1(1)
+        r1(1) = origin(1)
         r2(0) = r2(0) + 37
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
@@ -347,7 +347,7 @@ Partial Module 报价配置输出
         i = i - 1
 
         ' r3(1) is still on the last component row, so the subtotal goes one row below it.
-        r3(0) = point1(0)
+        r3(0) = origin(0)
 
         r3(0) = r3(0) + 110
         r3(1) = r3(1) - 11
@@ -375,7 +375,7 @@ Partial Module 报价配置输出
             acT = acadapp.ActiveDocument.ModelSpace.AddText("万元", r3, 5)
             acT.Layer = "6文字层"
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
 
         ' The order of these fee blocks sets the row order. Each checked box takes one row, steps
         ' r3 down by 11, and puts its amount in the total-price column at +146.
@@ -398,7 +398,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
         If Form1.CheckBox13.Checked = True Then
             i = i + 1
             r3(0) = r3(0) + 4
@@ -418,7 +418,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
         If Form1.CheckBox12.Checked = True Then
             i = i + 1
             r3(0) = r3(0) + 4
@@ -440,7 +440,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
         If Form1.CheckBox11.Checked = True Then
             i = i + 1
             r3(0) = r3(0) + 4
@@ -461,7 +461,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
         If Form1.CheckBox10.Checked = True Then
             i = i + 1
             r3(0) = r3(0) + 4
@@ -482,7 +482,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0)
+        r3(0) = origin(0)
         If Form1.CheckBox8.Checked = True Then
             i = i + 1
             r3(0) = r3(0) + 4
@@ -503,7 +503,7 @@ Partial Module 报价配置输出
 
             End If
         End If
-        r3(0) = point1(0) + 110
+        r3(0) = origin(0) + 110
         r3(1) = r3(1) - 11
         acT = acadapp.ActiveDocument.ModelSpace.AddText("总价合计", r3, 5)
         acT.Layer = "6文字层"

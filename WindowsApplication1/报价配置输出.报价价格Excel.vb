@@ -6,20 +6,20 @@ Partial Module 报价配置输出
     ''' </summary>
     Sub baojiajiageshuchuexcel()
         Dim jishu As Integer = 0
-        Dim myobject As Object = ""
+        Dim xlbook As Object = ""
         Dim xlsheet As Object
-        Dim dr As Integer
+        Dim answer As Integer
         On Error Resume Next
         Dim xlapplication As Object = CreateObject("excel.Application")
 
-        myobject = xlapplication.Workbooks.Add
+        xlbook = xlapplication.Workbooks.Add
         If Err.Number <> 0 Then
             MsgBox("不能运行Excel，请检查是否安装了Excel")
             Exit Sub
         End If
         On Error GoTo 0
 
-        xlsheet = myobject.Sheets("sheet1")
+        xlsheet = xlbook.Sheets("sheet1")
 
 
         xlsheet.Range("A2:I2").Merge()
@@ -218,18 +218,18 @@ Partial Module 报价配置输出
 
         ' Yes leaves the workbook open in a visible Excel. No saves it as .xls in the startup
         ' folder and quits Excel.
-        dr = MsgBox("操作成功，是否打开Excel？", vbYesNo, "外部程序调用提示")
-        If dr = MsgBoxResult.Yes Then
+        answer = MsgBox("操作成功，是否打开Excel？", vbYesNo, "外部程序调用提示")
+        If answer = MsgBoxResult.Yes Then
             xlapplication.Application.WindowState = 3 '最大化窗体
             xlapplication.Application.Visible = True
         Else
-            myobject.Saveas(Application.StartupPath & "\气箱脉冲袋除尘器报价价格表.xls")
-            myobject.close()
+            xlbook.Saveas(Application.StartupPath & "\气箱脉冲袋除尘器报价价格表.xls")
+            xlbook.close()
             xlapplication.Quit()
         End If
 
         xlsheet = vbNullString
-        myobject = vbNullString
+        xlbook = vbNullString
         xlapplication = vbNullString
     End Sub
 End Module

@@ -2,17 +2,17 @@ Partial Module 报价配置输出
     Public Sub baojiashuchuword()
 
         Dim L As Integer
-        Dim shuzim As Integer
-        Dim ou As Integer
+        Dim selectedRows As Integer
+        Dim answer As Integer
         Dim baojiatable As Object
-        Dim htable As Object
-        Dim i As Object
+        Dim titleRange As Object
+        Dim tableRange As Object
         Dim rowtotal As Integer
-        Dim shuzi As Object = ""
-        Dim adoc As Object
+        Dim worddoc As Object = ""
+        Dim wordapp As Object
         On Error Resume Next
-        adoc = CreateObject("Word.Application")
-        shuzi = adoc.Documents.Add(, , , )
+        wordapp = CreateObject("Word.Application")
+        worddoc = wordapp.Documents.Add(, , , )
 
 
 
@@ -24,35 +24,35 @@ Partial Module 报价配置输出
         On Error GoTo 0
 
 
-        htable = shuzi.Range(0, 0)  '不加可能会崩溃
-        htable.InsertBefore("气箱脉冲除尘器分项报价表")
-        htable.Font.Size = 16
-        htable.ParagraphFormat.Alignment = 1
+        titleRange = worddoc.Range(0, 0)  '不加可能会崩溃
+        titleRange.InsertBefore("气箱脉冲除尘器分项报价表")
+        titleRange.Font.Size = 16
+        titleRange.ParagraphFormat.Alignment = 1
 
         ' Offset 12 is the length of the title inserted above, so the table starts right after it.
         ' Changing the title text needs a matching offset.
-        i = shuzi.Range(12, 12)
+        tableRange = worddoc.Range(12, 12)
         For rowtotal = 0 To Form1.DataGridView4.RowCount - 1
             ' The selection column is read as Boolean, and an empty cell counts as not selected.
             ' The fill loop below uses the same test, so the row count and the rows written stay
             ' equal.
-            If CType(Form1.DataGridView4.Rows(rowtotal).Cells(1).Value, Boolean) Then
-                shuzim = shuzim + 1
+            If Form1.DataGridView4.Rows(rowtotal).Cells(1).Value Then
+                selectedRows = selectedRows + 1
             End If
         Next
 
-        If Form1.CheckBox9.Checked Then shuzim = shuzim + 1
-        If Form1.CheckBox13.Checked Then shuzim = shuzim + 1
-        If Form1.CheckBox12.Checked Then shuzim = shuzim + 1
-        If Form1.CheckBox11.Checked Then shuzim = shuzim + 1
-        If Form1.CheckBox10.Checked Then shuzim = shuzim + 1
-        If Form1.CheckBox8.Checked Then shuzim = shuzim + 1
+        If Form1.CheckBox9.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox13.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox12.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox11.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox10.Checked Then selectedRows = selectedRows + 1
+        If Form1.CheckBox8.Checked Then selectedRows = selectedRows + 1
 
 
         ' Rows are one header, one parts subtotal, one grand total, plus one per checked grid row
         ' and per checked CheckBox9, 13, 12, 11, 10 and 8. Every row written below must fit within
         ' this count.
-        baojiatable = shuzi.Tables.Add(i, shuzim + 3, 9)
+        baojiatable = worddoc.Tables.Add(tableRange, selectedRows + 3, 9)
         baojiatable.Columns(1).Width = 25
         baojiatable.Columns(2).Width = 80
         baojiatable.Columns(3).Width = 80
@@ -70,7 +70,7 @@ Partial Module 报价配置输出
         With baojiatable
             ' Every row is formatted here, before any merge changes the cell count of the later
             ' rows.
-            For L = 1 To (shuzim + 3)
+            For L = 1 To (selectedRows + 3)
                 .Rows(L).Range.ParagraphFormat.Alignment = 1
                 .Rows(L).Cells.VerticalAlignment = 1
                 .Rows(L).Range.Font.Size = 12
@@ -104,7 +104,7 @@ Partial Module 报价配置输出
 
         For rowtotal = 0 To Form1.DataGridView4.RowCount - 1
             With baojiatable
-                If CType(Form1.DataGridView4.Rows(rowtotal).Cells(1).Value, Boolean) Then
+                If Form1.DataGridView4.Rows(rowtotal).Cells(1).Value Then
                     L = L + 1
                     ' Row 1 is the header, so part numbers start at 1 from row 2.
                     .Cell(L, 1).Range.InsertAfter(L - 1)
@@ -133,7 +133,7 @@ Partial Module 报价配置输出
 
         ' After columns 1 to 6 are merged the row has four cells. Cell 2 then lies under the
         ' total-price column and cell 3 under the maker column.
-        shuzi.Range(baojiatable.Cell(L, 1).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+        worddoc.Range(baojiatable.Cell(L, 1).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
 
         baojiatable.Cell(L, 1).Range.InsertAfter("部件价格合计")
         ' Alignment 2 right-aligns the label against the amount cell.
@@ -155,107 +155,89 @@ Partial Module 报价配置输出
         ' Alignment 0 left-aligns the unit next to the amount.
         baojiatable.Cell(L, 3).Range.ParagraphFormat.Alignment = 0
         If Form1.CheckBox9.Checked = True Then '加工费
-            Dim t0
-            t0 = baojiatable
             L = L + 1
             ' Numbering skips the header and subtotal rows, so fees continue the part numbers.
             ' With three parts in rows 2 to 4 and the subtotal in row 5, the first fee row is row
             ' 6 and is numbered 4.
-            t0.Cell(L, 1).Range.InsertAfter(L - 2)
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
             ' Merging columns 2 to 6 leaves five cells, so cell 3 here lies under the total-price
             ' column.
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t0.Cell(L, 2).Range.InsertAfter("加工费用")
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("加工费用")
             If zongjiadanwei = 1 Then
-                t0.Cell(L, 3).Range.InsertAfter(Form1.TextBox25.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox25.Text)
             Else
                 ' In ten-thousand-yuan mode Val reads the text box, so empty or non-numeric text
                 ' counts as 0. In yuan mode the text is written as typed.
-                t0.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox25.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox25.Text)) / 10000), "0.0000"))
             End If
-            t0 = Nothing
         End If
 
         If Form1.CheckBox13.Checked = True Then '运输费
-            Dim t1
-            t1 = baojiatable
             L = L + 1
-            t1.Cell(L, 1).Range.InsertAfter(L - 2)
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t1.Cell(L, 2).Range.InsertAfter("运输费用")
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("运输费用")
             If zongjiadanwei = 1 Then
-                t1.Cell(L, 3).Range.InsertAfter(Form1.TextBox23.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox23.Text)
             Else
-                t1.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox23.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox23.Text)) / 10000), "0.0000"))
             End If
-            t1 = Nothing
         End If
 
 
         If Form1.CheckBox12.Checked = True Then '安装
-            Dim t2
-            t2 = baojiatable
             L = L + 1
-            t2.Cell(L, 1).Range.InsertAfter(L - 2)
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t2.Cell(L, 2).Range.InsertAfter("安装费用")
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("安装费用")
             If zongjiadanwei = 1 Then
-                t2.Cell(L, 3).Range.InsertAfter(Form1.TextBox22.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox22.Text)
             Else
-                t2.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox22.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox22.Text)) / 10000), "0.0000"))
             End If
-            t2 = Nothing
         End If
 
         If Form1.CheckBox11.Checked = True Then '管理费
-            Dim t3
-            t3 = baojiatable
             L = L + 1
-            t3.Cell(L, 1).Range.InsertAfter(L - 2)
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t3.Cell(L, 2).Range.InsertAfter("管理费用")
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("管理费用")
             If zongjiadanwei = 1 Then
-                t3.Cell(L, 3).Range.InsertAfter(Form1.TextBox27.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox27.Text)
             Else
-                t3.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox27.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox27.Text)) / 10000), "0.0000"))
             End If
-            t3 = Nothing
         End If
 
 
         If Form1.CheckBox10.Checked = True Then ' 其他费
-            Dim t4
-            t4 = baojiatable
             L = L + 1
-            t4.Cell(L, 1).Range.InsertAfter(L - 2)
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t4.Cell(L, 2).Range.InsertAfter("其他费用")
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("其他费用")
             If zongjiadanwei = 1 Then
-                t4.Cell(L, 3).Range.InsertAfter(Form1.TextBox26.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox26.Text)
             Else
-                t4.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox26.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox26.Text)) / 10000), "0.0000"))
             End If
-            t4 = Nothing
         End If
 
         If Form1.CheckBox8.Checked = True Then ' 税费
-            Dim t5
-            t5 = baojiatable
             L = L + 1
-            t5.Cell(L, 1).Range.InsertAfter(L - 2)
-            shuzi.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
-            t5.Cell(L, 2).Range.InsertAfter("税费")
+            baojiatable.Cell(L, 1).Range.InsertAfter(L - 2)
+            worddoc.Range(baojiatable.Cell(L, 2).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+            baojiatable.Cell(L, 2).Range.InsertAfter("税费")
             If zongjiadanwei = 1 Then
-                t5.Cell(L, 3).Range.InsertAfter(Form1.TextBox24.Text)
+                baojiatable.Cell(L, 3).Range.InsertAfter(Form1.TextBox24.Text)
             Else
-                t5.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox24.Text)) / 10000), "0.0000"))
+                baojiatable.Cell(L, 3).Range.InsertAfter(Format(((Val(Form1.TextBox24.Text)) / 10000), "0.0000"))
             End If
-            t5 = Nothing
         End If
 
 
         L = L + 1
-        shuzi.Range(baojiatable.Cell(L, 1).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
+        worddoc.Range(baojiatable.Cell(L, 1).range.start, baojiatable.Cell(L, 6).range.[end]).Cells.Merge()
         baojiatable.Cell(L, 1).Range.InsertAfter("总价合计")
         baojiatable.Cell(L, 1).Range.ParagraphFormat.Alignment = 2
         If zongjiadanwei = 1 Then
@@ -271,29 +253,28 @@ Partial Module 报价配置输出
             baojiatable.Cell(L, 3).Range.InsertAfter("万元")
         End If
         baojiatable.Cell(L, 3).Range.ParagraphFormat.Alignment = 0
-        ou = MsgBox("操作成功，是否打开Word？", MsgBoxStyle.YesNo, "外部程序调用提示")
-        ' 6 is the Yes answer of a Yes/No message box.
-        If ou = 6 Then
-            shuzi.Application.WindowState = 3
-            shuzi.Application.Visible = True
+        answer = MsgBox("操作成功，是否打开Word？", MsgBoxStyle.YesNo, "外部程序调用提示")
+        If answer = vbYes Then
+            worddoc.Application.WindowState = 3
+            worddoc.Application.Visible = True
             ' On this path Word stays open with the document unsaved. Only the references here are
             ' released.
-            i = Nothing
+            tableRange = Nothing
             baojiatable = Nothing
-            shuzi = Nothing
-            adoc = Nothing
+            worddoc = Nothing
+            wordapp = Nothing
         Else
             ' The file name is fixed and sits in the program folder, so each saved quotation
             ' targets the same path.
-            shuzi.SaveAs(Application.StartupPath & "\气箱脉冲除尘器报价表.doc")
-            i = Nothing
+            worddoc.SaveAs(Application.StartupPath & "\气箱脉冲除尘器报价表.doc")
+            tableRange = Nothing
             baojiatable = Nothing
-            shuzi.Close()
-            shuzi = Nothing
+            worddoc.Close()
+            worddoc = Nothing
 
             ' Word is quit only on the save path. Otherwise it would keep running hidden.
-            adoc.Quit()
-            adoc = Nothing
+            wordapp.Quit()
+            wordapp = Nothing
 
             Beep()
         End If

@@ -83,8 +83,7 @@ Partial Module 报价配置输出
 
         Dim result As Integer
         result = MsgBox("操作成功，是否打开Excel？", MsgBoxStyle.YesNo, "外部程序调用提示")
-        ' 6 is the Yes answer.
-        If result = 6 Then
+        If result = vbYes Then
             xlapp.Application.WindowState = 3
             xlapp.Application.Visible = True
         Else
