@@ -379,11 +379,11 @@ Partial Class Form1
         Me.报价导出ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.成本价格ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.成本导出WordToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.成本导出ExcelToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.成本导出ExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.成本导出CadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.报价价格ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.报价导出WrodToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.成本导出ExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.报价导出ExcelToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.报价导出CadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.除尘器尺寸输出ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.尺寸导出WrodToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -3479,7 +3479,7 @@ Partial Class Form1
         '
         '成本价格ToolStripMenuItem
         '
-        Me.成本价格ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.成本导出WordToolStripMenuItem, Me.成本导出ExcelToolStripMenuItem1, Me.成本导出CadToolStripMenuItem})
+        Me.成本价格ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.成本导出WordToolStripMenuItem, Me.成本导出ExcelToolStripMenuItem, Me.成本导出CadToolStripMenuItem})
         Me.成本价格ToolStripMenuItem.Name = "成本价格ToolStripMenuItem"
         Me.成本价格ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.成本价格ToolStripMenuItem.Text = "成本价格"
@@ -3491,12 +3491,12 @@ Partial Class Form1
         Me.成本导出WordToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.成本导出WordToolStripMenuItem.Text = "成本价格导出为 Word..."
         '
-        '成本导出ExcelToolStripMenuItem1
+        '成本导出ExcelToolStripMenuItem
         '
-        Me.成本导出ExcelToolStripMenuItem1.Enabled = False
-        Me.成本导出ExcelToolStripMenuItem1.Name = "成本导出ExcelToolStripMenuItem1"
-        Me.成本导出ExcelToolStripMenuItem1.Size = New System.Drawing.Size(206, 22)
-        Me.成本导出ExcelToolStripMenuItem1.Text = "成本价格导出为 Excel..."
+        Me.成本导出ExcelToolStripMenuItem.Enabled = False
+        Me.成本导出ExcelToolStripMenuItem.Name = "成本导出ExcelToolStripMenuItem"
+        Me.成本导出ExcelToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
+        Me.成本导出ExcelToolStripMenuItem.Text = "成本价格导出为 Excel..."
         '
         '成本导出CadToolStripMenuItem
         '
@@ -3507,7 +3507,7 @@ Partial Class Form1
         '
         '报价价格ToolStripMenuItem
         '
-        Me.报价价格ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.报价导出WrodToolStripMenuItem, Me.成本导出ExcelToolStripMenuItem, Me.报价导出CadToolStripMenuItem})
+        Me.报价价格ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.报价导出WrodToolStripMenuItem, Me.报价导出ExcelToolStripMenuItem, Me.报价导出CadToolStripMenuItem})
         Me.报价价格ToolStripMenuItem.Name = "报价价格ToolStripMenuItem"
         Me.报价价格ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.报价价格ToolStripMenuItem.Text = "报价价格"
@@ -3519,12 +3519,12 @@ Partial Class Form1
         Me.报价导出WrodToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.报价导出WrodToolStripMenuItem.Text = "报价价格导出为 Wrod..."
         '
-        '成本导出ExcelToolStripMenuItem
+        '报价导出ExcelToolStripMenuItem
         '
-        Me.成本导出ExcelToolStripMenuItem.Enabled = False
-        Me.成本导出ExcelToolStripMenuItem.Name = "成本导出ExcelToolStripMenuItem"
-        Me.成本导出ExcelToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
-        Me.成本导出ExcelToolStripMenuItem.Text = "报价价格导出为 Excel..."
+        Me.报价导出ExcelToolStripMenuItem.Enabled = False
+        Me.报价导出ExcelToolStripMenuItem.Name = "报价导出ExcelToolStripMenuItem"
+        Me.报价导出ExcelToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
+        Me.报价导出ExcelToolStripMenuItem.Text = "报价价格导出为 Excel..."
         '
         '报价导出CadToolStripMenuItem
         '

@@ -18,11 +18,11 @@ Partial Public Class Form1
     Friend WithEvents 报价配置导出CadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 成本价格ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 成本导出WordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 成本导出ExcelToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 成本导出ExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 成本导出CadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 报价价格ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 报价导出WrodToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents 成本导出ExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents 报价导出ExcelToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents 报价导出CadToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents 勾选全部部件ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -207,7 +207,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub 成本导出ExcelToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 成本导出ExcelToolStripMenuItem1.Click
+    Private Sub 成本导出ExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 成本导出ExcelToolStripMenuItem.Click
         chengbenjiageshuchuexcel()
 
     End Sub
@@ -222,7 +222,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub 成本导出ExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 成本导出ExcelToolStripMenuItem.Click
+    Private Sub 报价导出ExcelToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 报价导出ExcelToolStripMenuItem.Click
         baojiajiageshuchuexcel()
 
     End Sub

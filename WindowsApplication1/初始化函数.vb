@@ -1,9 +1,9 @@
 Module 初始化函数
     Public Sub chushihua()
-        ' wubgb is an Object because it serves first as a numeric loop counter and later as a
+        ' item is an Object because it serves first as a numeric loop counter and later as a
         ' worksheet in For Each.
-        Dim wubgb, wubkj As Object
-        Dim filedoce As Object
+        Dim item, adoConn As Object
+        Dim xlapp As Object
 
         Dim objWMIService, colItems As Object
         Dim objItem As Object
@@ -37,7 +37,7 @@ Module 初始化函数
 
         Dim name As String
         Dim k, j, zm As Integer
-        Dim wlm As Object
+        Dim adoRs As Object
         k = 1
         Dim reg As Microsoft.Win32.RegistryKey '建立参阅
         Dim sRK As Microsoft.Win32.RegistryKey '注册表对象
@@ -313,8 +313,8 @@ Module 初始化函数
         End If
 
         k = 1
-        Dim bdk10 As Double
-        bdk10 = 0
+        Dim officeVersion As Double
+        officeVersion = 0
         sRK = reg.OpenSubKey("software\Microsoft\Office\", False)
         ' The search stops at the first version subkey that has Excel\InstallRoot, in registry
         ' enumeration order.
@@ -323,75 +323,75 @@ Module 初始化函数
             If objItem Is Nothing = False Then
                 ' The subkey name is converted to Double, so "12.0" becomes 12 and can be compared
                 ' with the list below. A version not listed, such as 13, leaves k at 1.
-                bdk10 = sRK.GetSubKeyNames(j)
+                officeVersion = sRK.GetSubKeyNames(j)
                 Exit For
             End If
         Next
 
-        If bdk10 = 8.0 Then
+        If officeVersion = 8.0 Then
             k = 0
         End If
-        If bdk10 = 9.0 Then
+        If officeVersion = 9.0 Then
             k = 0
         End If
-        If bdk10 = 10.0 Then
+        If officeVersion = 10.0 Then
             k = 0
         End If
-        If bdk10 = 11.0 Then
+        If officeVersion = 11.0 Then
             k = 0
         End If
-        If bdk10 = 12.0 Then
+        If officeVersion = 12.0 Then
             k = 0
         End If
-        If bdk10 = 14.0 Then
+        If officeVersion = 14.0 Then
             k = 0
         End If
-        If bdk10 = 15.0 Then
+        If officeVersion = 15.0 Then
             k = 0
         End If
 
         ' Not applicable is shown when no Excel key was found or the version is not in the list.
-        If bdk10 = 0 Or k = 1 Then
+        If officeVersion = 0 Or k = 1 Then
             Form1.Label55.Text = Form1.Label55.Text + "Excel(不适用)|"
         Else
             Form1.Label55.Text = Form1.Label55.Text + "Excel(可用)"
         End If
 
-        ' k is reset, but bdk10 keeps the Excel result. When Excel was found, Word is judged by
-        ' the Excel version, and the Word search runs only when bdk10 is 0.
+        ' k is reset, but officeVersion keeps the Excel result. When Excel was found, Word is judged by
+        ' the Excel version, and the Word search runs only when officeVersion is 0.
         k = 1
-        If bdk10 = 0 Then
+        If officeVersion = 0 Then
             For j = 0 To sRK.SubKeyCount - 1
                 objItem = reg.OpenSubKey("software\Microsoft\Office\" & sRK.GetSubKeyNames(j) & "\Word", False)
                 If objItem Is Nothing = False Then
-                    bdk10 = sRK.GetSubKeyNames(j)
+                    officeVersion = sRK.GetSubKeyNames(j)
                     Exit For
                 End If
             Next
         End If
 
-        If bdk10 = 8.0 Then
+        If officeVersion = 8.0 Then
             k = 0
         End If
-        If bdk10 = 9.0 Then
+        If officeVersion = 9.0 Then
             k = 0
         End If
-        If bdk10 = 10.0 Then
+        If officeVersion = 10.0 Then
             k = 0
         End If
-        If bdk10 = 11.0 Then
+        If officeVersion = 11.0 Then
             k = 0
         End If
-        If bdk10 = 12.0 Then
+        If officeVersion = 12.0 Then
             k = 0
         End If
-        If bdk10 = 14.0 Then
+        If officeVersion = 14.0 Then
             k = 0
         End If
-        If bdk10 = 15.0 Then
+        If officeVersion = 15.0 Then
             k = 0
         End If
-        If bdk10 = 0 Or k = 1 Then
+        If officeVersion = 0 Or k = 1 Then
             Form1.Label55.Text = Form1.Label55.Text + "|Word(不适用)"
         Else
             Form1.Label55.Text = Form1.Label55.Text + "|Word(可用)"
@@ -405,58 +405,58 @@ Module 初始化函数
 
         ' The parameter file is read twice: first through ADO for the model table, then through
         ' Excel automation for the other sheets.
-        wubkj = CreateObject("adodb.connection")
+        adoConn = CreateObject("adodb.connection")
         Dim sql As String
         Dim y As Object
-        wlm = CreateObject("ADODB.recordset")
+        adoRs = CreateObject("ADODB.recordset")
         If System.IO.File.Exists(Application.StartupPath & "\jbcs.dll") Then
             ' The file is opened as an Excel 8.0 workbook. IMEX=1 makes the provider read
             ' mixed-type columns as text.
-            wubkj.Open("provider=microsoft.jet.oledb.4.0;extended properties='excel 8.0;IMEX=1;';data source= " & Application.StartupPath & "\jbcs.dll")
+            adoConn.Open("provider=microsoft.jet.oledb.4.0;extended properties='excel 8.0;IMEX=1;';data source= " & Application.StartupPath & "\jbcs.dll")
             ' The field order here fixes the y(n, row) indices used below. Adding or reordering a
             ' column shifts every later index and the divisor 18.
             sql = "select 型号,风量1,平均风量,风量2,过滤风速1,平均风速,过滤风速2,过滤面积,上箱室数,每室滤袋数,每室脉冲数量,脉冲阀规格,滤袋直径,滤袋长度,单条面积,基本钢耗,灰斗数,列数 from [除尘器标准参数$]"
             ' The constants are ADO's keyset cursor (1) and optimistic locking (3).
-            wlm.Open(sql, wubkj, 1, 3)
+            adoRs.Open(sql, adoConn, 1, 3)
 
             ' The recordset and connection are released right after GetRows, so everything below
             ' works on the in-memory array.
-            y = wlm.GetRows
+            y = adoRs.GetRows
             sql = Nothing
-            wlm.Close()
-            wubkj.Close()
-            wlm = Nothing
-            wubkj = Nothing
+            adoRs.Close()
+            adoConn.Close()
+            adoRs = Nothing
+            adoConn = Nothing
 
 
             ' GetRows returns a (field, row) array of 18 fields, so Length / 18 is the row count.
             ' With 40 sheet rows there are 720 elements and the loop runs 0 to 39.
-            For wubgb = 0 To (y.length / 18) - 1
+            For item = 0 To (y.length / 18) - 1
                 ' Rows with an empty model are skipped, and each kept row takes the next slot, so
                 ' slot n is grid row n.
-                If y(0, wubgb) Is DBNull.Value = False Then
+                If y(0, item) Is DBNull.Value = False Then
                     ' The counter is incremented from whatever value it holds on entry, so it must
                     ' be zero before this routine runs.
                     ccqbiaozhungeshu = ccqbiaozhungeshu + 1
                     ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqxuhao = ccqbiaozhungeshu
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqxinghao = y(0, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang1 = y(1, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang2 = y(2, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang3 = y(3, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu1 = y(4, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu2 = y(5, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu3 = y(6, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqguolvmianji = y(7, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqshangxiangtishuliang = y(8, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaishuliang = y(9, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfshuliang = y(10, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfguige = y(11, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaizhijing = y(12, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaichangdu = y(13, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqdantiaolvdaimianji = y(14, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqganghao = y(15, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqhuidoushul = y(16, wubgb)
-                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlieshu = y(17, wubgb)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqxinghao = y(0, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang1 = y(1, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang2 = y(2, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfenglang3 = y(3, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu1 = y(4, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu2 = y(5, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqfengsu3 = y(6, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqguolvmianji = y(7, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqshangxiangtishuliang = y(8, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaishuliang = y(9, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfshuliang = y(10, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqmianchongfguige = y(11, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaizhijing = y(12, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlvdaichangdu = y(13, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqdantiaolvdaimianji = y(14, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqganghao = y(15, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqhuidoushul = y(16, item)
+                    ccqbiaozhuncanshu(ccqbiaozhungeshu - 1).ccqlieshu = y(17, item)
                 End If
             Next
 
@@ -464,89 +464,89 @@ Module 初始化函数
             'ccqguolvmianji，ccqshangxiangtishuliang，ccqlvdaishuliang，ccqmianchongfshuliang，ccqmianchongfguige，ccqlvdaizhijing，ccqlvdaichangdu，ccqdantiaolvdaimianji
             'ccqganghao，ccqhuidoushul，ccqlieshu
             Form1.DataGridView2.RowCount = ccqbiaozhungeshu
-            For wubgb = 0 To ccqbiaozhungeshu - 1
-                Form1.DataGridView2.Rows(wubgb).Cells(0).Value = ccqbiaozhuncanshu(wubgb).ccqxuhao
+            For item = 0 To ccqbiaozhungeshu - 1
+                Form1.DataGridView2.Rows(item).Cells(0).Value = ccqbiaozhuncanshu(item).ccqxuhao
                 ' ccqdaihao is read from tyset.wtl only later in this routine, so the prefix here
                 ' is whatever value it held on entry.
-                Form1.DataGridView2.Rows(wubgb).Cells(1).Value = ccqdaihao & ccqbiaozhuncanshu(wubgb).ccqxinghao
+                Form1.DataGridView2.Rows(item).Cells(1).Value = ccqdaihao & ccqbiaozhuncanshu(item).ccqxinghao
                 ' Int removes the fractional part, so 8500.7 shows as 8500. The three values are
                 ' shown as low～mid～high.
-                Form1.DataGridView2.Rows(wubgb).Cells(2).Value = Int(ccqbiaozhuncanshu(wubgb).ccqfenglang1) & "～" & Int(ccqbiaozhuncanshu(wubgb).ccqfenglang2) & "～" & Int(ccqbiaozhuncanshu(wubgb).ccqfenglang3)
-                Form1.DataGridView2.Rows(wubgb).Cells(3).Value = ccqbiaozhuncanshu(wubgb).ccqfengsu1 & "～" & ccqbiaozhuncanshu(wubgb).ccqfengsu2 & "～" & ccqbiaozhuncanshu(wubgb).ccqfengsu3
-                Form1.DataGridView2.Rows(wubgb).Cells(4).Value = Int(ccqbiaozhuncanshu(wubgb).ccqguolvmianji)
+                Form1.DataGridView2.Rows(item).Cells(2).Value = Int(ccqbiaozhuncanshu(item).ccqfenglang1) & "～" & Int(ccqbiaozhuncanshu(item).ccqfenglang2) & "～" & Int(ccqbiaozhuncanshu(item).ccqfenglang3)
+                Form1.DataGridView2.Rows(item).Cells(3).Value = ccqbiaozhuncanshu(item).ccqfengsu1 & "～" & ccqbiaozhuncanshu(item).ccqfengsu2 & "～" & ccqbiaozhuncanshu(item).ccqfengsu3
+                Form1.DataGridView2.Rows(item).Cells(4).Value = Int(ccqbiaozhuncanshu(item).ccqguolvmianji)
                 ' The bag size is shown as diameter × length with a φ prefix.
-                Form1.DataGridView2.Rows(wubgb).Cells(5).Value = "φ" & ccqbiaozhuncanshu(wubgb).ccqlvdaizhijing & "×" & ccqbiaozhuncanshu(wubgb).ccqlvdaichangdu
+                Form1.DataGridView2.Rows(item).Cells(5).Value = "φ" & ccqbiaozhuncanshu(item).ccqlvdaizhijing & "×" & ccqbiaozhuncanshu(item).ccqlvdaichangdu
             Next
 
 
         End If
 
         ' This block runs whether or not the ADO branch above ran. The workbook path is the same.
-        filedoce = CreateObject("excel.Application")
-        y = filedoce.Workbooks.Open(Application.StartupPath & "\jbcs.dll")
+        xlapp = CreateObject("excel.Application")
+        y = xlapp.Workbooks.Open(Application.StartupPath & "\jbcs.dll")
         ' This is the only Err check in the routine. A failure to start Excel or to open the file
         ' skips all table and settings loading below.
         If Err.Number <> 0 Then
-            filedoce.Quit()
+            xlapp.Quit()
             Err.Clear()
             MsgBox("不能运行Excel，请检查是否安装了Excel")
         Else
 
-            Dim wubjishuliangji As Integer
+            Dim sheetRow As Integer
             ' The two fixed sheets, 参数 and 除尘器标准参数, are not tables. A workbook with 7 sheets gives
             ' 5 tables, matching the k entries filled below.
             gzbgeshu = (y.Worksheets.Count - 2)
             k = 0
-            For Each wubgb In y.Sheets
+            For Each item In y.Sheets
                 ' Row 1 of each table sheet is a header. Data starts at row 2 and ends at the
                 ' first row whose column A is blank.
-                wubjishuliangji = 2
-                If wubgb.name <> "参数" And wubgb.name <> "除尘器标准参数" Then
-                    gzbmingcheng(k, 0, 0) = wubgb.name
+                sheetRow = 2
+                If item.name <> "参数" And item.name <> "除尘器标准参数" Then
+                    gzbmingcheng(k, 0, 0) = item.name
                     ' A table with no data rows still gets its name stored and a count of 1.
-                    Do While wubgb.Cells(wubjishuliangji, 1).Value <> ""
+                    Do While item.Cells(sheetRow, 1).Value <> ""
                         ' Sheet row r goes to index r - 1. Index 0 is kept for the sheet name in
                         ' (k, 0, 0) and the row count in (k, 0, 1).
-                        gzbmingcheng(k, (wubjishuliangji - 1), 0) = wubgb.Cells(wubjishuliangji, 1).Value
-                        gzbmingcheng(k, (wubjishuliangji - 1), 1) = wubgb.Cells(wubjishuliangji, 2).Value
-                        gzbmingcheng(k, (wubjishuliangji - 1), 2) = wubgb.Cells(wubjishuliangji, 3).Value
-                        gzbmingcheng(k, (wubjishuliangji - 1), 3) = wubgb.Cells(wubjishuliangji, 4).Value
-                        gzbmingcheng(k, (wubjishuliangji - 1), 4) = wubgb.Cells(wubjishuliangji, 5).Value
-                        wubjishuliangji = wubjishuliangji + 1
+                        gzbmingcheng(k, (sheetRow - 1), 0) = item.Cells(sheetRow, 1).Value
+                        gzbmingcheng(k, (sheetRow - 1), 1) = item.Cells(sheetRow, 2).Value
+                        gzbmingcheng(k, (sheetRow - 1), 2) = item.Cells(sheetRow, 3).Value
+                        gzbmingcheng(k, (sheetRow - 1), 3) = item.Cells(sheetRow, 4).Value
+                        gzbmingcheng(k, (sheetRow - 1), 4) = item.Cells(sheetRow, 5).Value
+                        sheetRow = sheetRow + 1
                     Loop
                     ' Element (k, 0, 1) holds one more than the number of data rows. If rows 2 to
                     ' 6 are filled, the loop stops at 7 and 6 is stored, with the entries at
                     ' indices 1 to 5.
-                    gzbmingcheng(k, 0, 1) = (wubjishuliangji - 1)
+                    gzbmingcheng(k, 0, 1) = (sheetRow - 1)
                     k = k + 1
                 End If
                 ' Rows 2 to 5 of the 参数 sheet fill wxck(0) to wxck(3). Columns 1 to 3 map to N, FA
                 ' and RG.
-                If wubgb.name = "参数" Then
-                    wxck(0).N = wubgb.Cells(2, 1).Value
-                    wxck(0).FA = wubgb.Cells(2, 2).Value
-                    wxck(0).RG = wubgb.Cells(2, 3).Value
-                    wxck(1).N = wubgb.Cells(3, 1).Value
-                    wxck(1).FA = wubgb.Cells(3, 2).Value
-                    wxck(1).RG = wubgb.Cells(3, 3).Value
-                    wxck(2).N = wubgb.Cells(4, 1).Value
-                    wxck(2).FA = wubgb.Cells(4, 2).Value
-                    wxck(2).RG = wubgb.Cells(4, 3).Value
+                If item.name = "参数" Then
+                    wxck(0).N = item.Cells(2, 1).Value
+                    wxck(0).FA = item.Cells(2, 2).Value
+                    wxck(0).RG = item.Cells(2, 3).Value
+                    wxck(1).N = item.Cells(3, 1).Value
+                    wxck(1).FA = item.Cells(3, 2).Value
+                    wxck(1).RG = item.Cells(3, 3).Value
+                    wxck(2).N = item.Cells(4, 1).Value
+                    wxck(2).FA = item.Cells(4, 2).Value
+                    wxck(2).RG = item.Cells(4, 3).Value
 
-                    wxck(3).N = wubgb.Cells(5, 1).Value
-                    wxck(3).FA = wubgb.Cells(5, 2).Value
-                    wxck(3).RG = wubgb.Cells(5, 3).Value
+                    wxck(3).N = item.Cells(5, 1).Value
+                    wxck(3).FA = item.Cells(5, 2).Value
+                    wxck(3).RG = item.Cells(5, 3).Value
 
                 End If
 
-            Next wubgb
-            wubgb = Nothing
+            Next item
+            item = Nothing
             ' The workbook is closed and Quit is called so that the Excel process started above
             ' does not stay running.
             y.Close()
             y = Nothing
-            filedoce.Quit()
-            filedoce = Nothing
+            xlapp.Quit()
+            xlapp = Nothing
             ' Grid 4 gets one row per table sheet counted from the workbook.
             Form1.DataGridView4.RowCount = gzbgeshu
             Form1.ToolStripStatusLabel1.Text = "除尘器样本规格 共" & ccqbiaozhungeshu & "种"

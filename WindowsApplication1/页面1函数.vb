@@ -14,21 +14,21 @@ Module 页面1函数
         Form1.TextBox7.Text = 0
         Form1.TextBox6.Text = 1
 
-        Dim ccqzuixiaofengsu As Double
-        Dim ccqzuidafengsu As Double
-        Dim ccqzuoxiaoguolv As Double
-        Dim ccqzuoguolv As Double
+        Dim ccqzuixiaomianji As Double
+        Dim ccqzuidamianji As Double
+        Dim ccqzuixiaofengliang As Double
+        Dim ccqzuidafengliang As Double
 
         ' Both bounds are TextBox1 scaled by the percentages in TextBox3 and TextBox4. For
         ' example, 10000 with -10 and 10 gives 9000 and 11000. Empty or non-numeric text raises a
         ' conversion error.
-        ccqzuoxiaoguolv = Form1.TextBox1.Text * (1 + Form1.TextBox3.Text / 100)
-        ccqzuoguolv = Form1.TextBox1.Text * (1 + Form1.TextBox4.Text / 100)
+        ccqzuixiaofengliang = Form1.TextBox1.Text * (1 + Form1.TextBox3.Text / 100)
+        ccqzuidafengliang = Form1.TextBox1.Text * (1 + Form1.TextBox4.Text / 100)
 
         ' TextBox2 is scaled the same way. The area test below can only match when the TextBox3
         ' result is not above the TextBox4 result.
-        ccqzuixiaofengsu = Form1.TextBox2.Text * (1 + Form1.TextBox3.Text / 100)
-        ccqzuidafengsu = Form1.TextBox2.Text * (1 + Form1.TextBox4.Text / 100)
+        ccqzuixiaomianji = Form1.TextBox2.Text * (1 + Form1.TextBox3.Text / 100)
+        ccqzuidamianji = Form1.TextBox2.Text * (1 + Form1.TextBox4.Text / 100)
 
         ' m counts matches and is also the next free slot in the list.
         m = 0
@@ -37,7 +37,7 @@ Module 页面1函数
             ' And binds tighter than Or, so this reads as (first bound inside the inclusive range
             ' fenglang1 to fenglang3) Or (second bound inside it). A model whose whole range lies
             ' between the two bounds matches neither part.
-            If ccqzuoxiaoguolv >= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang1 And ccqzuoxiaoguolv <= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang3 Or ccqzuoguolv >= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang1 And ccqzuoguolv <= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang3 Then
+            If ccqzuixiaofengliang >= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang1 And ccqzuixiaofengliang <= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang3 Or ccqzuidafengliang >= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang1 And ccqzuidafengliang <= 变量定义.ccqbiaozhuncanshu(i).ccqfenglang3 Then
 
                 变量定义.ccqlsbiaozhuncanshu(m).ccqxuhao = m + 1
                 变量定义.ccqlsbiaozhuncanshu(m).ccqxinghao = 变量定义.ccqbiaozhuncanshu(i).ccqxinghao
@@ -67,7 +67,7 @@ Module 页面1函数
             Else
                 ' The area test runs only when the range test failed, so each model is added at
                 ' most once.
-                If ccqzuixiaofengsu <= 变量定义.ccqbiaozhuncanshu(i).ccqguolvmianji And ccqzuidafengsu >= 变量定义.ccqbiaozhuncanshu(i).ccqguolvmianji Then
+                If ccqzuixiaomianji <= 变量定义.ccqbiaozhuncanshu(i).ccqguolvmianji And ccqzuidamianji >= 变量定义.ccqbiaozhuncanshu(i).ccqguolvmianji Then
                     变量定义.ccqlsbiaozhuncanshu(m).ccqxuhao = m + 1
                     变量定义.ccqlsbiaozhuncanshu(m).ccqxinghao = 变量定义.ccqbiaozhuncanshu(i).ccqxinghao
                     变量定义.ccqlsbiaozhuncanshu(m).ccqfenglang1 = 变量定义.ccqbiaozhuncanshu(i).ccqfenglang1

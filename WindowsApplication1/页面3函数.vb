@@ -91,7 +91,7 @@ Module 页面3函数
         Form1.价格输出CadToolStripMenuItem.Enabled = True
 
         Form1.报价导出WrodToolStripMenuItem.Enabled = True
-        Form1.成本导出ExcelToolStripMenuItem.Enabled = True
+        Form1.报价导出ExcelToolStripMenuItem.Enabled = True
         Form1.报价导出CadToolStripMenuItem.Enabled = True
 
         Form1.尺寸导出WrodToolStripMenuItem.Enabled = True
@@ -99,7 +99,7 @@ Module 页面3函数
         Form1.图形导出CadToolStripMenuItem.Enabled = True
 
         Form1.成本导出WordToolStripMenuItem.Enabled = True
-        Form1.成本导出ExcelToolStripMenuItem1.Enabled = True
+        Form1.成本导出ExcelToolStripMenuItem.Enabled = True
         Form1.成本导出CadToolStripMenuItem.Enabled = True
 
         Form1.报价配置导出WrodToolStripMenuItem.Enabled = True
@@ -125,15 +125,15 @@ Module 页面3函数
         '过滤风速
         ccqjisuan.ccqfengsu = Format(ccqjisuan.ccqfenglang / ccqjisuan.ccqguolvmianji / 60, "0.00")
 
-        Dim dantiaolvdaimianji As Single
+        Dim qinghuiguolvmianji As Single
         ' Area still filtering while one chamber is offline for cleaning: total chambers minus
         ' one. With 64 bags of 2.45 m² and 2 columns of 5 chambers, this is 64 × 2.45 × 9 ≈ 1411
         ' m². With only one chamber in total, the divisor on the next line is zero.
-        dantiaolvdaimianji = ccqjisuan.ccqlvdaishuliang * ccqjisuan.ccqdantiaolvdaimianji * (ccqjisuan.ccqshangxiangtishuliang * ccqjisuan.ccqlieshu - 1)
+        qinghuiguolvmianji = ccqjisuan.ccqlvdaishuliang * ccqjisuan.ccqdantiaolvdaimianji * (ccqjisuan.ccqshangxiangtishuliang * ccqjisuan.ccqlieshu - 1)
 
         ' Same flow, spread over the reduced area. At 90000 m³/h: 90000 / 1411 / 60 ≈ 1.06 m/min,
         ' against about 0.96 m/min with all chambers online.
-        ccqjisuan.ccqqinghuifengsu = Format(ccqjisuan.ccqfenglang / dantiaolvdaimianji / 60, "0.00") '清灰过滤风速
+        ccqjisuan.ccqqinghuifengsu = Format(ccqjisuan.ccqfenglang / qinghuiguolvmianji / 60, "0.00") '清灰过滤风速
 
 
         ccqjisuan.ccqmianchongfshuliang = Form1.ComboBox3.Text '脉冲阀     直角
