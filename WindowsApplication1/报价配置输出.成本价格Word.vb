@@ -26,10 +26,10 @@ Partial Module 报价配置输出
         Dim tableRange As Object = worddoc.Range(14, 14)
 
         Dim selectedRows As Integer
-        Dim tableRow, i As Integer
+        Dim zj, i As Integer
         selectedRows = 0
         ' A grid row is selected when column 1 holds True. This count must match the fill loop
-        ' below, or Cell(tableRow, …) runs past the last row.
+        ' below, or Cell(zj, …) runs past the last row.
         For i = 0 To Form1.DataGridView4.RowCount - 1
 
             If Form1.DataGridView4.Rows(i).Cells(1).Value Then
@@ -73,197 +73,197 @@ Partial Module 报价配置输出
         costTable.Borders.OutsideLineWidth = 12
         costTable.Borders.InsideLineStyle = 1
         With costTable
-            For tableRow = 1 To 3 + selectedRows
-                .rows(tableRow).Range.ParagraphFormat.Alignment = 1
-                .rows(tableRow).Cells.VerticalAlignment = 1
-                .rows(tableRow).Range.Font.Size = 12
-                .rows(tableRow).Height = 22
+            For zj = 1 To 3 + selectedRows
+                .rows(zj).Range.ParagraphFormat.Alignment = 1
+                .rows(zj).Cells.VerticalAlignment = 1
+                .rows(zj).Range.Font.Size = 12
+                .rows(zj).Height = 22
             Next
 
-            tableRow = 1
-            .rows(tableRow).Range.Font.Size = 12
-            .rows(tableRow).Height = 25
-            .Cell(tableRow, 1).Range.InsertAfter("序号")
-            .Cell(tableRow, 2).Range.InsertAfter("部件名称")
-            .Cell(tableRow, 3).Range.InsertAfter("规格")
-            .Cell(tableRow, 4).Range.InsertAfter("单位")
-            .Cell(tableRow, 5).Range.InsertAfter("数量")
+            zj = 1
+            .rows(zj).Range.Font.Size = 12
+            .rows(zj).Height = 25
+            .Cell(zj, 1).Range.InsertAfter("序号")
+            .Cell(zj, 2).Range.InsertAfter("部件名称")
+            .Cell(zj, 3).Range.InsertAfter("规格")
+            .Cell(zj, 4).Range.InsertAfter("单位")
+            .Cell(zj, 5).Range.InsertAfter("数量")
             ' Unit price and total price each have their own unit setting; 1 means yuan and any
             ' other value means ten-thousand yuan.
             If danjiadanwei = 1 Then
-                .Cell(tableRow, 6).Range.InsertAfter("单价" & vbNewLine & "(元)")
+                .Cell(zj, 6).Range.InsertAfter("单价" & vbNewLine & "(元)")
             Else
-                .Cell(tableRow, 6).Range.InsertAfter("单价" & vbNewLine & "(万元)")
+                .Cell(zj, 6).Range.InsertAfter("单价" & vbNewLine & "(万元)")
             End If
 
             If zongjiadanwei = 1 Then
-                .Cell(tableRow, 7).Range.InsertAfter("总价" & vbNewLine & "(元)")
+                .Cell(zj, 7).Range.InsertAfter("总价" & vbNewLine & "(元)")
             Else
-                .Cell(tableRow, 7).Range.InsertAfter("总价" & vbNewLine & "(万元)")
+                .Cell(zj, 7).Range.InsertAfter("总价" & vbNewLine & "(万元)")
             End If
 
-            .Cell(tableRow, 8).Range.InsertAfter("厂家")
-            .Cell(tableRow, 9).Range.InsertAfter("备注")
+            .Cell(zj, 8).Range.InsertAfter("厂家")
+            .Cell(zj, 9).Range.InsertAfter("备注")
 
         End With
 
         For i = 0 To Form1.DataGridView4.RowCount - 1
             With costTable
                 If Form1.DataGridView4.Rows(i).Cells(1).Value Then
-                    tableRow += 1
+                    zj += 1
                     ' Numbering starts at 1 because row 1 is the header.
-                    .Cell(tableRow, 1).Range.InsertAfter(tableRow - 1)
-                    .Cell(tableRow, 2).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(2).Value)
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(3).Value)
-                    .Cell(tableRow, 4).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(4).Value)
-                    .Cell(tableRow, 5).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(5).Value)
+                    .Cell(zj, 1).Range.InsertAfter(zj - 1)
+                    .Cell(zj, 2).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(2).Value)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(3).Value)
+                    .Cell(zj, 4).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(4).Value)
+                    .Cell(zj, 5).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(5).Value)
 
                     If danjiadanwei = 1 Then
-                        .Cell(tableRow, 6).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(6).Value)
+                        .Cell(zj, 6).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(6).Value)
                     Else
                         ' Converts yuan to ten-thousand yuan with four decimals, for example 12345
                         ' becomes 1.2345.
-                        .Cell(tableRow, 6).Range.InsertAfter(Format((Form1.DataGridView4.Rows(i).Cells(6).Value / 10000), "0.0000"))
+                        .Cell(zj, 6).Range.InsertAfter(Format((Form1.DataGridView4.Rows(i).Cells(6).Value / 10000), "0.0000"))
                     End If
 
                     If zongjiadanwei = 1 Then
-                        .Cell(tableRow, 7).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(7).Value)
+                        .Cell(zj, 7).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(7).Value)
                     Else
-                        .Cell(tableRow, 7).Range.InsertAfter(Format((Form1.DataGridView4.Rows(i).Cells(7).Value / 10000), "0.0000"))
+                        .Cell(zj, 7).Range.InsertAfter(Format((Form1.DataGridView4.Rows(i).Cells(7).Value / 10000), "0.0000"))
                     End If
-                    .Cell(tableRow, 8).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(11).Value)
-                    .Cell(tableRow, 9).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(12).Value)
+                    .Cell(zj, 8).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(11).Value)
+                    .Cell(zj, 9).Range.InsertAfter(Form1.DataGridView4.Rows(i).Cells(12).Value)
 
                 End If
             End With
         Next
-        tableRow += 1
+        zj += 1
 
         ' After merging columns 1 to 6, the row has only four cells. Cell 2 is then the old
         ' total-price column and cell 3 is the old manufacturer column.
-        worddoc.Range(costTable.Cell(tableRow, 1).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-        costTable.Cell(tableRow, 1).Range.InsertAfter("部件成本合计")
-        costTable.Cell(tableRow, 1).Range.ParagraphFormat.Alignment = 2
+        worddoc.Range(costTable.Cell(zj, 1).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+        costTable.Cell(zj, 1).Range.InsertAfter("部件成本合计")
+        costTable.Cell(zj, 1).Range.ParagraphFormat.Alignment = 2
         If zongjiadanwei = 1 Then
             ' Shows the module total cbbjhj as it stands; the table does not add up its own rows.
-            costTable.Cell(tableRow, 2).Range.InsertAfter(cbbjhj)
+            costTable.Cell(zj, 2).Range.InsertAfter(cbbjhj)
         Else
-            costTable.Cell(tableRow, 2).Range.InsertAfter(Format(cbbjhj / 10000, "0.0000"))
+            costTable.Cell(zj, 2).Range.InsertAfter(Format(cbbjhj / 10000, "0.0000"))
 
         End If
-        costTable.Cell(tableRow, 2).Range.ParagraphFormat.Alignment = 1
+        costTable.Cell(zj, 2).Range.ParagraphFormat.Alignment = 1
         If zongjiadanwei = 1 Then
-            costTable.Cell(tableRow, 3).Range.InsertAfter("元")
+            costTable.Cell(zj, 3).Range.InsertAfter("元")
         Else
-            costTable.Cell(tableRow, 3).Range.InsertAfter("万元")
+            costTable.Cell(zj, 3).Range.InsertAfter("万元")
         End If
-        costTable.Cell(tableRow, 3).Range.ParagraphFormat.Alignment = 0
+        costTable.Cell(zj, 3).Range.ParagraphFormat.Alignment = 0
 
         If Form1.CheckBox2.Checked = True Then
             With costTable
-                tableRow += 1
+                zj += 1
                 ' The subtotal row has no number, so subtracting 2 continues the numbering from
                 ' the components. With three components in rows 2 to 4, the first extra cost lands
                 ' in row 6 and is numbered 4.
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
                 ' Merging columns 2 to 6 shifts the old total-price column to cell 3.
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("加工成本")
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("加工成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox32.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox32.Text)
                 Else
                     ' In ten-thousand-yuan mode Val reads the text box, so empty or non-numeric
                     ' text counts as 0.
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox32.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox32.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
         If Form1.CheckBox3.Checked = True Then
             With costTable
-                tableRow += 1
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("运输成本")
+                zj += 1
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("运输成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox33.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox33.Text)
                 Else
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox33.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox33.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
         If Form1.CheckBox4.Checked = True Then
             With costTable
-                tableRow += 1
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("安装成本")
+                zj += 1
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("安装成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox34.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox34.Text)
                 Else
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox34.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox34.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
         If Form1.CheckBox5.Checked = True Then
             With costTable
-                tableRow += 1
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("管理成本")
+                zj += 1
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("管理成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox17.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox17.Text)
                 Else
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox17.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox17.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
         If Form1.CheckBox6.Checked = True Then
             With costTable
-                tableRow += 1
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("其他成本")
+                zj += 1
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("其他成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox19.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox19.Text)
                 Else
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox19.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox19.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
         If Form1.CheckBox7.Checked = True Then
             With costTable
-                tableRow += 1
-                .Cell(tableRow, 1).Range.InsertAfter(tableRow - 2)
-                worddoc.Range(costTable.Cell(tableRow, 2).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-                .Cell(tableRow, 2).Range.InsertAfter("税费成本")
+                zj += 1
+                .Cell(zj, 1).Range.InsertAfter(zj - 2)
+                worddoc.Range(costTable.Cell(zj, 2).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+                .Cell(zj, 2).Range.InsertAfter("税费成本")
                 If zongjiadanwei = 1 Then
-                    .Cell(tableRow, 3).Range.InsertAfter(Form1.TextBox18.Text)
+                    .Cell(zj, 3).Range.InsertAfter(Form1.TextBox18.Text)
                 Else
-                    .Cell(tableRow, 3).Range.InsertAfter(Format(Val(Form1.TextBox18.Text) / 10000, "0.0000"))
+                    .Cell(zj, 3).Range.InsertAfter(Format(Val(Form1.TextBox18.Text) / 10000, "0.0000"))
                 End If
             End With
         End If
-        tableRow += 1
+        zj += 1
 
         ' Same merge as the subtotal row, so cell 2 holds the amount and cell 3 holds the unit.
-        worddoc.Range(costTable.Cell(tableRow, 1).range.start, costTable.Cell(tableRow, 6).range.end).Cells.Merge()
-        costTable.Cell(tableRow, 1).Range.InsertAfter("总成本合计")
-        costTable.Cell(tableRow, 1).Range.ParagraphFormat.Alignment = 2
+        worddoc.Range(costTable.Cell(zj, 1).range.start, costTable.Cell(zj, 6).range.end).Cells.Merge()
+        costTable.Cell(zj, 1).Range.InsertAfter("总成本合计")
+        costTable.Cell(zj, 1).Range.ParagraphFormat.Alignment = 2
         If zongjiadanwei = 1 Then
             ' Shows the module total cbhj as it stands; it is not summed from the rows above.
-            costTable.Cell(tableRow, 2).Range.InsertAfter(cbhj)
+            costTable.Cell(zj, 2).Range.InsertAfter(cbhj)
         Else
-            costTable.Cell(tableRow, 2).Range.InsertAfter(Format(cbhj / 10000, "0.0000"))
+            costTable.Cell(zj, 2).Range.InsertAfter(Format(cbhj / 10000, "0.0000"))
 
         End If
 
-        costTable.Cell(tableRow, 2).Range.ParagraphFormat.Alignment = 1
+        costTable.Cell(zj, 2).Range.ParagraphFormat.Alignment = 1
         If zongjiadanwei = 1 Then
-            costTable.Cell(tableRow, 3).Range.InsertAfter("元")
+            costTable.Cell(zj, 3).Range.InsertAfter("元")
         Else
-            costTable.Cell(tableRow, 3).Range.InsertAfter("万元")
+            costTable.Cell(zj, 3).Range.InsertAfter("万元")
         End If
-        costTable.Cell(tableRow, 3).Range.ParagraphFormat.Alignment = 0
+        costTable.Cell(zj, 3).Range.ParagraphFormat.Alignment = 0
 
         Dim ret As Integer
         ret = MsgBox("操作成功，是否打开Word？", MsgBoxStyle.YesNo, "外部程序调用提示")
