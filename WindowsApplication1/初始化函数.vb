@@ -357,8 +357,8 @@ Module 初始化函数
             Form1.Label55.Text = Form1.Label55.Text + "Excel(可用)"
         End If
 
-        ' k is reset, but officeVersion keeps the Excel result. When Excel was found, Word is judged by
-        ' the Excel version, and the Word search runs only when officeVersion is 0.
+        ' k is reset, but officeVersion keeps the Excel result. When Excel was found, Word is judged
+        ' by the Excel version, and the Word search runs only when officeVersion is 0.
         k = 1
         If officeVersion = 0 Then
             For j = 0 To sRK.SubKeyCount - 1

@@ -180,8 +180,8 @@ Partial Module 报价配置输出
         End If
 
         ' One line per row for parts, the subtotal, the extra costs and the grand total, each 11
-        ' below the last, starting under the header line. The bottom ends at origin(1) - 11 * (partRows +
-        ' costRows + 3).
+        ' below the last, starting under the header line. The bottom ends at origin(1) - 11 *
+        ' (partRows + costRows + 3).
         For m = 1 To partRows + costRows + 2
             pt1(0) = origin(0)
             pt1(1) = pt1(1) - 11
@@ -279,17 +279,18 @@ Partial Module 报价配置输出
         pt1(1) = origin(1)
         pt2(0) = pt2(0) + 12
         ' Column lines at +12, +42, +82, +97 and +117 stop at the bottom of the last part row,
-        ' origin(1) - 11 * (partRows + 1). Below that the subtotal and grand total labels span the merged
-        ' width. Example: partRows = 3, costRows = 2 gives a bottom of origin(1) - 88 and an end of origin(1) -
-        ' 44.
+        ' origin(1) - 11 * (partRows + 1). Below that the subtotal and grand total labels span the
+        ' merged width. Example: partRows = 3, costRows = 2 gives a bottom of origin(1) - 88 and an
+        ' end of origin(1) - 44.
         pt2(1) = bottom(1) + (costRows + 2) * 11
         ent = myacad.ActiveDocument.ModelSpace.AddLine(pt1, pt2)
         ent.Layer = "2细线层"
 
         pt1(0) = pt1(0)
         ' The serial column gets a second segment that runs from the bottom of the subtotal row to
-        ' the top of the grand total row. Only the numbered extra-cost rows are divided, and the
-        ' two total rows stay open. With the numbers above it runs from origin(1) - 55 to origin(1) - 77.
+        ' the top of the grand total row. Only the numbered extra-cost rows are divided, and the two
+        ' total rows stay open. With the numbers above it runs from origin(1) - 55 to
+        ' origin(1) - 77.
         pt1(1) = origin(1) - (partRows + 2) * 11
         pt2(0) = pt2(0)
         pt2(1) = bottom(1) + 11

@@ -33,10 +33,10 @@ Partial Module 报价配置输出
                 selectedRows = selectedRows + 1
             End If
         Next
-        ' selectedRows counts every row between the header and the total except the subtotal. The table
-        ' therefore spans rows 2 to selectedRows+5: the title, the header, the components, the subtotal,
-        ' the optional costs and the total. For example, 3 components and 2 checked costs end at
-        ' row 10.
+        ' selectedRows counts every row between the header and the total except the subtotal. The
+        ' table therefore spans rows 2 to selectedRows+5: the title, the header, the components, the
+        ' subtotal, the optional costs and the total. For example, 3 components and 2 checked costs
+        ' end at row 10.
         If Form1.CheckBox2.Checked Then selectedRows = selectedRows + 1
         If Form1.CheckBox3.Checked Then selectedRows = selectedRows + 1
         If Form1.CheckBox4.Checked Then selectedRows = selectedRows + 1

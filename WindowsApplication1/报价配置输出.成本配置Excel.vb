@@ -28,8 +28,8 @@ Partial Module 报价配置输出
         osheet.Columns("F:F").ColumnWidth = 10
         osheet.Columns("G:G").ColumnWidth = 15
 
-        ' Count the ticked rows first so the bordered and formatted block, rows 2 to selectedRows+3, is sized
-        ' before any data is written. This test must match the one in the fill loop below.
+        ' Count the ticked rows first so the bordered and formatted block, rows 2 to selectedRows+3,
+        ' is sized before any data is written. This test must match the one in the fill loop below.
         For I = 0 To Form1.DataGridView4.RowCount - 1
             If Form1.DataGridView4.Rows(I).Cells(1).Value Then
                 selectedRows += 1

@@ -162,8 +162,8 @@ Partial Module 报价配置输出
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"
 
-        ' partRows counts checked component rows and costRows counts checked fee boxes. The grid and the
-        ' vertical lines are sized from these counts, so they must match the rows drawn below.
+        ' partRows counts checked component rows and costRows counts checked fee boxes. The grid and
+        ' the vertical lines are sized from these counts, so they must match the rows drawn below.
         For j = 0 To Form1.DataGridView4.RowCount - 1
             If Form1.DataGridView4.Rows(j).Cells(1).Value Then partRows = partRows + 1
         Next j
@@ -268,8 +268,8 @@ Partial Module 报价配置输出
         r1(0) = r1(0) + 12
         r1(1) = origin(1)
         r2(0) = r2(0) + 12
-        ' Ends at the top of the subtotal row: bottom + (costRows+2)*11 = top - 11*(partRows+1). With 3
-        ' components and 2 fees that is top-44.
+        ' Ends at the top of the subtotal row: bottom + (costRows+2)*11 = top - 11*(partRows+1).
+        ' With 3 components and 2 fees that is top-44.
         r2(1) = bottom(1) + (costRows + 2) * 11
         acLine = acadapp.ActiveDocument.ModelSpace.AddLine(r1, r2)
         acLine.Layer = "2细线层"

@@ -152,8 +152,8 @@ Partial Module 报价配置输出
 
         pt3(1) = origin(1) - 9.5
         pt3(0) = origin(0)
-        ' tickedRows starts at 1 and is raised before drawing, so the first ticked row is numbered tickedRows -
-        ' 1 = 1.
+        ' tickedRows starts at 1 and is raised before drawing, so the first ticked row is numbered
+        ' tickedRows - 1 = 1.
         tickedRows = 1
         For dt = 0 To Form1.DataGridView4.RowCount - 1
             If Form1.DataGridView4.Rows(dt).Cells(1).Value Then '序号
